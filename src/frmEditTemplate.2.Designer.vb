@@ -1,0 +1,54 @@
+Partial Class frmEditTemplate
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents cbFileFormat As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents tbRowDelimiter As System.Windows.Forms.TextBox
+    Friend WithEvents lblRowDelimiter As System.Windows.Forms.Label
+    Friend WithEvents tbTextQualifier As System.Windows.Forms.TextBox
+    Friend WithEvents cbColNames As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnFileChooser As System.Windows.Forms.Button
+    Friend WithEvents tbSampleFileName As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents dgvSampleFile As System.Windows.Forms.DataGridView
+    Friend WithEvents btnLoadSampleFile As System.Windows.Forms.Button
+    Friend WithEvents cb_AddSpaces As System.Windows.Forms.CheckBox
+    Friend WithEvents lblTextQualifier As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents tbDesc As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents tbName As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents btnSave As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbClose As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbUndo As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbHelp As System.Windows.Forms.ToolStripButton
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents tbLinesToSkip As System.Windows.Forms.TextBox
+    Friend WithEvents RichTextBox1 As System.Windows.Forms.RichTextBox
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents NoneToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AnimalInfoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BreedCodeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SexToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DOBToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BirthYearToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FateToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FateDateToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ColourToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ConcievedByAIToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImplantedByToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ClassificationToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DamTagToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SireTagToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GradeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HornStatusToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PrefixToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SuffixToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,44 @@
+Partial Class frmEditTemplate
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TreatmentDataToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Procedure1ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Treatment1ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TreatmentDate1ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Dose1ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TotalCost1ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BatchNumber1ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Comment1ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Procedure2ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Treatment2ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TreatmentDate2ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Dose2ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TotalCost2ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BatchNumber2ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Comment2ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Procedure3ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Treatment3ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TreatmentDate3ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Dose3ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TotalCost3ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BatchNumber3ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Comment3ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Procedure4ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Treatment4ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TreatmentDate4ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Dose4ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TotalCost4ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BatchNumber4ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Comment4ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Procedure5ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Treatment5ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TreatmentDate5ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Dose5ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TotalCost5ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BatchNumber5ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Comment5ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PerformanceDataToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TraitCode1ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TraitCode1ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TraitDate1ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class
