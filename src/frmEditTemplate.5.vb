@@ -111,7 +111,7 @@ Partial Public Class frmEditTemplate
         MenuItemClick(sender)
     End Sub
 
-    Private Sub AlternativeIDToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles NLISIDToolStripMenuItem.Click
+    Private Sub AlternativeIDToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles AlternativeIDToolStripMenuItem.Click
         MenuItemClick(sender)
     End Sub
 

@@ -417,6 +417,106 @@ Partial Public Class frmImportWizard
 
 #End Region
 
+#Region " Import Summary "
+
+    ''' <summary>
+    ''' Copies the rows the preview shows into ProcTable, one column per grid column named by its
+    ''' header, then counts each record type and ticks the types that were found.
+    ''' </summary>
+    Private Sub calculateImportSummary()
+        ProcTable = New DataTable
+        For Each col As DataGridViewColumn In dgvSampleFile.Columns
+            ProcTable.Columns.Add(col.HeaderText)
+        Next
+        For Each row As DataRow In CType(dgvSampleFile.DataSource, DataTable).Rows
+            Dim values(dgvSampleFile.Columns.Count - 1) As Object
+            For Each col As DataGridViewColumn In dgvSampleFile.Columns
+                values(col.Index) = row(col.DataPropertyName)
+            Next
+            ProcTable.Rows.Add(values)
+        Next
+
+        Dim found As Integer = 0
+        found += ShowCount(cbAnimals, "Animals", CheckForAnimals())
+        found += ShowCount(cbAnimalNotes, "Animal Notes", CheckForAnimalNote())
+        found += ShowCount(cbContacts, "Contacts", CheckForContacts())
+        found += ShowCount(cbContactNotes, "Contact Notes", CheckForContactNotes())
+        found += ShowCount(cbMovements, "Movements", CheckForMovements())
+        found += ShowCount(cbProcedures, "Procedures", CheckForProcedures())
+        found += ShowCount(cbTraits, "Traits", CheckForTraits())
+        found += ShowCount(cbWeights, "Weights", CheckForWeights())
+        found += ShowCount(cbSales, "Sales", CheckForAnimalSales())
+        found += ShowCount(cbPurchases, "Purchases", CheckForAnimalPurchases())
+        found += ShowCount(cbWorksheets, "Worksheets", CheckForAnimalWorksheets())
+        found += ShowCount(cbMatings, "Matings", CheckForAnimalMatings())
+        found += ShowCount(cbPregTest, "Preg Tests", CheckForAnimalPregTests())
+
+        lbl_NoData.Visible = (found = 0)
+        btn4Finish.Enabled = (found > 0)
+    End Sub
+
+    Private Function ShowCount(ByVal cb As CheckBox, ByVal RecordType As String, ByVal Count As Integer) As Integer
+        cb.Text = RecordType & " (" & Count.ToString & ")"
+        cb.Checked = Count > 0
+        cb.Enabled = Count > 0
+        Return Count
+    End Function
+
+    Private Sub btn4back_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn4back.Click
+        ShowTab(2)
+    End Sub
+
+    ''' <summary>
+    ''' Converts each ticked record type, lists the results and writes the import file.
+    ''' </summary>
+    Private Sub btn4Finish_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn4Finish.Click
+        TextToFile = ""
+        rtb_Results.Clear()
+        RunConvert(cbAnimals, "Animals", AddressOf ConvertAnimals)
+        RunConvert(cbAnimalNotes, "Animal Notes", AddressOf ConvertAnimalNotes)
+        RunConvert(cbContacts, "Contacts", AddressOf ConvertContacts)
+        RunConvert(cbContactNotes, "Contact Notes", AddressOf ConvertContactNotes)
+        RunConvert(cbMovements, "Movements", AddressOf ConvertAnimalMovements)
+        RunConvert(cbProcedures, "Procedures", AddressOf ConvertAnimalProcedures)
+        RunConvert(cbTraits, "Traits", AddressOf ConvertAnimalTraits)
+        RunConvert(cbWeights, "Weights", AddressOf ConvertAnimalWeights)
+        RunConvert(cbSales, "Sales", AddressOf ConvertAnimalSales)
+        RunConvert(cbPurchases, "Purchases", AddressOf ConvertAnimalPurchases)
+        RunConvert(cbWorksheets, "Worksheets", AddressOf ConvertAnimalWorksheets)
+        RunConvert(cbMatings, "Matings", AddressOf ConvertAnimalMatings)
+        RunConvert(cbPregTest, "Preg Tests", AddressOf ConvertAnimalPregTests)
+        lblCurrentActivity.Text = "Current Activity:"
+
+        Try
+            System.IO.File.WriteAllText(tbOutputFileName.Text, TextToFile)
+        Catch ex As Exception
+            MsgBox("Unable to write the import file '" & tbOutputFileName.Text & "': " & ex.Message)
+            Exit Sub
+        End Try
+        ShowTab(4)
+    End Sub
+
+    Private Sub RunConvert(ByVal cb As CheckBox, ByVal RecordType As String, ByVal Convert As Func(Of String))
+        If cb.Checked Then
+            lblCurrentActivity.Text = "Current Activity: Converting " & RecordType
+            lblCurrentActivity.Refresh()
+            rtb_Results.AppendText(Convert() & vbNewLine)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' A maximum of 0 or more starts the bar again; -1 only moves it on.
+    ''' </summary>
+    Private Sub UpdateProgress(ByVal value As Integer, ByVal maximum As Integer)
+        If maximum >= 0 Then
+            ProgressBar1.Value = 0
+            ProgressBar1.Maximum = maximum
+        End If
+        ProgressBar1.Value = value
+    End Sub
+
+#End Region
+
 #Region " Form Nav Buttons "
 
     Private Sub btn5Finish_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn5Finish.Click

@@ -194,6 +194,19 @@ Partial Public Class frmImportWizard
 
     End Sub
 
+    Private Sub btn1Next_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn1Next.Click
+        Try
+            SelectedTemplate = New Guid(dgvTemplates.CurrentRow.Cells("FT_GUID").Value.ToString)
+        Catch ex As Exception
+            Exit Sub
+        End Try
+
+        ' File names given on the command line are filled in for the user.
+        If Not IsNothing(OutputFileName) AndAlso OutputFileName.Length > 0 Then tbOutputFileName.Text = OutputFileName
+        If Not IsNothing(InputFileName) AndAlso InputFileName.Length > 0 Then tbInputFileName.Text = InputFileName
+        ShowTab(1)
+    End Sub
+
 #End Region 'Tab 1 - Select Template
 
 #Region "Tab 2 - Choose files"

@@ -45,7 +45,7 @@ Partial Public Class frmImportWizard
         End If
         ' Location and date are checked in both directions here and below, so either one on its
         ' own produces a warning.
-        If arrColumnNames.Contains("Moved to Location") And arrColumnNames.Contains("Movement Date") = False Then
+        If arrColumnNames.Contains("Moved To Location") And arrColumnNames.Contains("Movement Date") = False Then
             strResponse += "Movements - A Moved To Location column was specified but 'Movement Date' was not, to add Movements you will need (Animal Tag or EID; Moved To Location; Movement Date) columns" & vbNewLine & vbNewLine
         End If
         If arrColumnNames.Contains("Movement Date") And arrColumnNames.Contains("Moved To Location") = False Then
@@ -403,7 +403,7 @@ Partial Public Class frmImportWizard
         MenuItemClick(sender)
     End Sub
 
-    Private Sub AlternativeIDToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NLISIDToolStripMenuItem.Click
+    Private Sub AlternativeIDToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AlternativeIDToolStripMenuItem.Click
         MenuItemClick(sender)
     End Sub
 

@@ -758,7 +758,7 @@ Partial Public Class frmImportWizard
     ''' same pattern: a Handles clause on the designer field and a call to MenuItemClick with
     ''' sender.
     ''' </summary>
-    Private Sub PregTestDateToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PregTestDateToolStripMenuItem.Click
+    Private Sub PregTestDateToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PregTestDateToolStripMenuItem.Click, ResultToolStripMenuItem.Click, WetDryToolStripMenuItem.Click, ConditionScoreToolStripMenuItem.Click, WhoTestedToolStripMenuItem.Click, WeeksPregnentToolStripMenuItem.Click
         MenuItemClick(sender)
 
     End Sub

@@ -535,6 +535,84 @@ Partial Public Class frmImportWizard
         Return ReturnStr
     End Function
 
+    Private Function ConvertAnimals() As String
+        Return ConvertRecords("Animals", "[Animal Tag] <> ''", Function(r) populateAnimalsClass(New clImportAnimal, r).ReturnSBImportLine)
+    End Function
+
+    Private Function ConvertAnimalNotes() As String
+        Return ConvertRecords("Animal Notes", IdentifierFilter("[Animal Note] <> '' and [Date of Note] <> ''"), Function(r) populateAnimalNotesClass(New clImportAnimalDairy, r).ReturnSBImportLine)
+    End Function
+
+    Private Function ConvertAnimalSales() As String
+        Return ConvertRecords("Animal Sales", IdentifierFilter("[Sale Date] <> ''"), Function(r) populateAnimalSalesClass(New clImportAnimalSales, r).ReturnSBImportLine)
+    End Function
+
+    Private Function ConvertAnimalPurchases() As String
+        Return ConvertRecords("Animal Purchases", IdentifierFilter("[Purchase Date] <> ''"), Function(r) populateAnimalPurchaseClass(New clImportAnimalPurchases, r).ReturnSBImportLine)
+    End Function
+
+    Private Function ConvertContacts() As String
+        Return ConvertRecords("Contacts", "[Client Code] <> ''", Function(r) populateContactsClass(New clImportContact, r).ReturnSBImportLine)
+    End Function
+
+    Private Function ConvertContactNotes() As String
+        Return ConvertRecords("Contact Notes", "[Client Code] <> '' and [Contact Note] <> '' and [Date of Note] <> ''", Function(r) populateContactNotesClass(New clImportContactDiary, r).ReturnSBImportLine)
+    End Function
+
+    Private Function ConvertAnimalMovements() As String
+        Return ConvertRecords("Animal Movements", IdentifierFilter("[Movement Date] <> '' and [Moved To Location] <> ''"), Function(r) populateAnimalMovementsClass(New clImportMovements, r).ReturnSBImportLine)
+    End Function
+
+    ''' <summary>
+    ''' Puts the animal identifier rule of the CheckFor functions in front of the other rules: with
+    ''' both Animal Tag and EID columns either one is enough, else the one present must be filled.
+    ''' </summary>
+    Private Function IdentifierFilter(ByVal OtherRules As String) As String
+        Dim TagChk As Boolean = False
+        Dim EIDChk As Boolean = False
+        For Each dColumn As DataGridViewColumn In dgvSampleFile.Columns
+            If dColumn.HeaderText = "Animal Tag" Then TagChk = True
+            If dColumn.HeaderText = "Elect ID (EID)" Then EIDChk = True
+        Next
+        If TagChk = True And EIDChk = False Then
+            Return "[Animal Tag] <> '' and " & OtherRules
+        ElseIf TagChk = False And EIDChk = True Then
+            Return "[Elect ID (EID)] <> '' and " & OtherRules
+        End If
+        Return "([Animal Tag] <> '' or [Elect ID (EID)] <> '') and " & OtherRules
+    End Function
+
+    ''' <summary>
+    ''' Converts each ProcTable row that RowFilter lets through into one line of TextToFile, the
+    ''' way ConvertAnimalWeights does, and returns the summary sentence.
+    ''' </summary>
+    Private Function ConvertRecords(ByVal RecordType As String, ByVal RowFilter As String, ByVal ImportLine As Func(Of DataRowView, String)) As String
+        Dim NoOfRecsConverted As Integer = 0
+        Dim NoOfRecsFailed As Integer = 0
+        Try
+            Dim x As Integer = 1
+            Dim tmpDV As New DataView(ProcTable)
+            tmpDV.RowFilter = RowFilter
+            UpdateProgress(0, tmpDV.Count)
+            For Each tmpDR As DataRowView In tmpDV
+                UpdateProgress(x, -1)
+                Try
+                    TextToFile = TextToFile & ImportLine(tmpDR) & ControlChars.NewLine
+                    NoOfRecsConverted = NoOfRecsConverted + 1
+                Catch ex As Exception
+                    NoOfRecsFailed = NoOfRecsFailed + 1
+                End Try
+                x = x + 1
+            Next
+            UpdateProgress(0, 0)
+            tmpDV.Dispose()
+        Catch ex As Exception
+            MsgBox("Errors Occured while Processing " & RecordType & ": " & ex.Message)
+        End Try
+
+        Return "Processed " & NoOfRecsConverted.ToString & " " & RecordType & "; " & NoOfRecsFailed.ToString & " failed"
+    End Function
+
 #End Region
 
 End Class

@@ -2285,7 +2285,7 @@ Partial Class frmImportWizard
         '
         Me.LotNoToolStripMenuItem.Name = "LotNoToolStripMenuItem"
         Me.LotNoToolStripMenuItem.Size = New System.Drawing.Size(186, 22)
-        Me.LotNoToolStripMenuItem.Text = "LotNo"
+        Me.LotNoToolStripMenuItem.Text = "Lot No"
         '
         'frmImportWizard
         '

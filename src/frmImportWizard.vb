@@ -30,7 +30,7 @@ Partial Public Class frmImportWizard
     Friend WithEvents AddressLine2ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents LotNoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 
-    Dim dt As DataTable
+    Dim dt As New DataTable
     ''' <summary>
     ''' Guid is a structure, so this field is never Nothing. Code that tests whether a template has
     ''' been chosen must compare values and cannot use Is Nothing.

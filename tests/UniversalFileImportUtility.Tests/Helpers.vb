@@ -1,0 +1,55 @@
+Imports System.Reflection
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Reaches the forms' private handlers and Friend controls the way the forms' own events do.
+''' </summary>
+Module Helpers
+    Private Const Members As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+
+    Public ReadOnly AppDir As String = Path.GetDirectoryName(GetType(UniversalFileImportUtility.frmMain).Assembly.Location)
+
+    Public Function Run(ByVal target As Object, ByVal name As String, ParamArray args() As Object) As Object
+        Return target.GetType().GetMethod(name, Members).Invoke(target, args)
+    End Function
+
+    Public Function Part(ByVal target As Object, ByVal name As String) As Object
+        Dim t As Type = target.GetType()
+        Dim p As PropertyInfo = t.GetProperty(name, Members)
+        If p IsNot Nothing Then Return p.GetValue(target)
+        Return t.GetField(name, Members).GetValue(target)
+    End Function
+
+    Public Sub SetPart(ByVal target As Object, ByVal name As String, ByVal value As Object)
+        Dim f As FieldInfo = target.GetType().GetField(name, Members)
+        If f IsNot Nothing Then f.SetValue(target, value) Else target.GetType().GetProperty(name, Members).SetValue(target, value)
+    End Sub
+
+    ''' <summary>
+    ''' A fresh, empty template store beside the program, as frmMain's load leaves it.
+    ''' </summary>
+    Public Sub ClearStore()
+        File.WriteAllText(Path.Combine(AppDir, "Data", "Templates.xml"), "")
+    End Sub
+
+    Public Function Fixture(ByVal name As String) As String
+        Return Path.Combine(AppDir, "Data", name)
+    End Function
+End Module
+
+Module Globals
+    Private ReadOnly ModGlobal As Type = GetType(UniversalFileImportUtility.frmMain).Assembly.GetType("UniversalFileImportUtility.modGlobal")
+
+    ''' <summary>
+    ''' Reads or sets a property of the program's modGlobal module.
+    ''' </summary>
+    Public Property SharedValue(ByVal name As String) As Object
+        Get
+            Return ModGlobal.GetProperty(name).GetValue(Nothing)
+        End Get
+        Set(ByVal value As Object)
+            ModGlobal.GetProperty(name).SetValue(Nothing, value)
+        End Set
+    End Property
+End Module
