@@ -331,11 +331,12 @@ Partial Public Class frmImportWizard
                         End If
                     End If
 
+                    ' Tab indexes are zero-based, so 2 is the third (preview) tab. It is shown
+                    ' first, so that the preview grid exists and makes its columns as it is filled.
+                    ShowTab(2)
                     ' LoadPreview reloads the template from SelectedTemplate, so the sheet name
                     ' must be saved first or the preview would read the old sheet.
                     LoadPreview()
-                    ' Tab indexes are zero-based, so 2 is the third (preview) tab.
-                    ShowTab(2)
 
                 Else
                     MsgBox("An output file must be specified to continue")

@@ -400,6 +400,7 @@ Partial Public Class frmImportWizard
             Next
 
             dgvSampleFile.DataSource = dt
+            ShowAddedColumn(DateColtoAdd)
             Try
                 ' This scrolls to the new last column. A failure to scroll is ignored and the
                 ' column is still added.
@@ -434,11 +435,22 @@ Partial Public Class frmImportWizard
             Next
 
             dgvSampleFile.DataSource = dt
+            ShowAddedColumn(TypeofCodeToAdd)
             Try
                 dgvSampleFile.FirstDisplayedScrollingColumnIndex = dgvSampleFile.Columns.Count - 1
             Catch ex As Exception
 
             End Try
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Mono's grid does not take up a column added to the table it is bound to, so the column is
+    ''' added to the grid where it is missing.
+    ''' </summary>
+    Private Sub ShowAddedColumn(ByVal name As String)
+        If Not dgvSampleFile.Columns.Contains(name) Then
+            dgvSampleFile.Columns.Add(New DataGridViewTextBoxColumn With {.Name = name, .DataPropertyName = name, .HeaderText = name, .SortMode = DataGridViewColumnSortMode.NotSortable})
         End If
     End Sub
 

@@ -53,3 +53,38 @@ Module Globals
         End Set
     End Property
 End Module
+
+Module Dialogs
+    ''' <summary>
+    ''' Answers, once, the first open form that fits, as a person would: a timer looks for it while
+    ''' the code under test waits in a modal dialog.
+    ''' </summary>
+    Public Function Answer(ByVal fits As Func(Of Form, Boolean), ByVal reply As Action(Of Form)) As Timer
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms
+                                   If fits(f) Then
+                                       t.Stop()
+                                       reply(f)
+                                       Exit For
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Return t
+    End Function
+
+    ''' <summary>
+    ''' Closes the next message box, and returns what it said.
+    ''' </summary>
+    Public Function CloseMessageBox() As Func(Of String)
+        Dim said As String = Nothing
+        Answer(Function(f) f.GetType().Name = "MessageBoxForm",
+               Sub(f)
+                   ' The box draws its text itself, so it is read from the form's own string fields.
+                   said = String.Join(" ", f.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) x.GetValue(f)))
+                   f.Close()
+               End Sub)
+        Return Function() said
+    End Function
+End Module

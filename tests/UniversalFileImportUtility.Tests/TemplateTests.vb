@@ -1,0 +1,96 @@
+Imports UniversalFileImportUtility
+
+Public Class TemplateTests
+    Public Sub New()
+        ClearStore()
+    End Sub
+
+    <Fact>
+    Public Sub TemplateIsCreatedEditedSavedReadBackAndRemoved()
+        Dim id As Guid = Guid.NewGuid
+        Dim created As New clTemplateDetails(id, "Weights", "Scale file", clTemplateDetails.FileFormat.Delimited, ",", """", False, False, 0, "", Nothing)
+
+        Dim edited As New clTemplateDetails With {
+            .Name = "Weights 2", .Desc = "Crush scale", .Format = clTemplateDetails.FileFormat.Excel, .RowDelimiter = ";",
+            .TextQualifier = "'", .SkipFirstRow = True, .AddSpaceToEIDs = True, .SkipAdditionalRows = 2, .SheetName = "Weights",
+            .ColumnMappings = {New clColumnMapping(0, "Animal Tag"), New clColumnMapping(2, "Weight")}}
+        edited.SaveChanges(id)
+
+        Dim back As New clTemplateDetails(id)
+        Assert.Equal("Weights 2", back.Name)
+        Assert.Equal("Crush scale", back.Desc)
+        Assert.Equal(clTemplateDetails.FileFormat.Excel, back.Format)
+        Assert.Equal(";", back.RowDelimiter)
+        Assert.Equal("'", back.TextQualifier)
+        Assert.Equal("True", back.SkipFirstRow)
+        Assert.True(back.AddSpaceToEIDs)
+        Assert.Equal(2, back.SkipAdditionalRows)
+        Assert.Equal("Weights", back.SheetName)
+        Assert.Equal({"0 Animal Tag", "2 Weight"}, back.ColumnMappings.Select(Function(m) m.ColumnNo & " " & m.ColumnMappedTo))
+
+        Dim headers As DataTable = New clTemplateDetails().GetHeaders()
+        Assert.Equal(id.ToString, headers.Rows.Cast(Of DataRow).Single()("FT_GUID"))
+
+        Call New clTemplateDetails().RemoveTemplate(id)
+        Assert.Empty(New clTemplateDetails().GetHeaders().Rows)
+        Assert.DoesNotContain(id.ToString, File.ReadAllText(Path.Combine(AppDir, "Data", "Templates.xml")))
+    End Sub
+
+    <Fact>
+    Public Sub SavingOneTemplatesColumnsKeepsTheOthers()
+        Dim a As Guid = Guid.NewGuid, b As Guid = Guid.NewGuid
+        Dim ta As New clTemplateDetails(a, "A", "", clTemplateDetails.FileFormat.Delimited, ",", "", True, False, 0, "", Nothing)
+        Dim tb As New clTemplateDetails(b, "B", "", clTemplateDetails.FileFormat.Delimited, ",", "", True, False, 0, "", Nothing)
+        Dim columns As New clTemplateDetails With {.ColumnMappings = {New clColumnMapping(1, "Sex")}}
+        columns.SaveColumns(a)
+        columns.ColumnMappings = {New clColumnMapping(4, "DOB")}
+        columns.SaveColumns(b)
+        columns.ColumnMappings = {}
+        columns.SaveColumns(b)
+
+        Assert.Equal("Sex", New clTemplateDetails(a).ColumnMappings.Single().ColumnMappedTo)
+        Assert.Empty(New clTemplateDetails(b).ColumnMappings)
+    End Sub
+
+    <Fact>
+    Public Sub AddNewRefusesANameInUseAndTakesAFreeOne()
+        Dim existing As New clTemplateDetails(Guid.NewGuid, "Weights", "", clTemplateDetails.FileFormat.Delimited, ",", "", True, False, 0, "", Nothing)
+        Dim add As New frmAddNew
+        add.Show()
+        SharedValue("NewTemplateName") = ""
+        Part(add, "tbName").Text = "Weights"
+        Dim said As Func(Of String) = CloseMessageBox()
+        Run(add, "btnOK_Click", add, EventArgs.Empty)
+        Assert.Contains("already in use", said())
+        Assert.Equal("", SharedValue("NewTemplateName"))
+
+        Part(add, "tbName").Text = "Births"
+        Part(add, "tbDesc").Text = "Calving book"
+        Run(add, "btnOK_Click", add, EventArgs.Empty)
+        Assert.Equal("Births", SharedValue("NewTemplateName"))
+        Assert.Equal("Calving book", SharedValue("NewTemplateDesc"))
+        Assert.True(add.IsDisposed OrElse Not add.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub EditTemplateLoadsACsvSampleMapsAColumnAndSavesIt()
+        Dim id As Guid = Guid.NewGuid
+        Dim created As New clTemplateDetails(id, "Weights", "", clTemplateDetails.FileFormat.Delimited, ",", """", False, False, 0, "", Nothing)
+        Dim edit As New frmEditTemplate With {.EditTemplate = id, .SampleFile = Fixture("weights.csv")}
+        edit.Show()
+
+        Dim grid As DataGridView = Part(edit, "dgvSampleFile")
+        Assert.Equal({"Animal Tag", "Elect ID (EID)", "Weight", "Col 3", "Col 4"}, grid.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.HeaderText))
+        Assert.Equal(3, grid.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+
+        SetPart(edit, "CurrentSelColumn", 3)
+        CType(Part(edit, "WeighDateToolStripMenuItem"), ToolStripMenuItem).PerformClick()
+        Assert.Equal("Weigh Date", grid.Columns(3).HeaderText)
+        Run(edit, "SaveChanges")
+        edit.Close()
+
+        Dim saved As New clTemplateDetails(id)
+        Assert.Equal("True", saved.SkipFirstRow)
+        Assert.Equal({"0 Animal Tag", "1 Elect ID (EID)", "2 Weight", "3 Weigh Date"}, saved.ColumnMappings.Select(Function(m) m.ColumnNo & " " & m.ColumnMappedTo))
+    End Sub
+End Class

@@ -1,0 +1,129 @@
+Imports UniversalFileImportUtility
+
+Public Class WizardTests
+    Private ReadOnly InputFile As String = Path.Combine(AppDir, "wizard-in.csv")
+    Private ReadOnly OutputFile As String = Path.Combine(AppDir, "wizard-out.dat")
+
+    Private Const Weighings As String = "Tag,EID,Weight,Weigh Date,Obs" & vbLf &
+        "A101,982000123456789,350,01/02/2024,W1" & vbLf &
+        "A102,,362,01/02/2024,W1" & vbLf &
+        ",,371,01/02/2024,W1" & vbLf
+
+    Private ReadOnly WeighingColumns As clColumnMapping() = {New clColumnMapping(0, "Animal Tag"), New clColumnMapping(1, "Elect ID (EID)"),
+        New clColumnMapping(2, "Weight"), New clColumnMapping(3, "Weigh Date"), New clColumnMapping(4, "Obs Code")}
+
+    ''' <summary>
+    ''' Stores a template of the given columns, then takes the wizard through its first two steps
+    ''' to the preview of the CSV text.
+    ''' </summary>
+    Private Function Preview(ByVal csv As String, ByVal columns As clColumnMapping()) As frmImportWizard
+        ClearStore()
+        Dim id As Guid = Guid.NewGuid
+        Dim created As New clTemplateDetails(id, "Weighings", "", clTemplateDetails.FileFormat.Delimited, ",", """", True, False, 0, "", Nothing)
+        Call New clTemplateDetails With {.ColumnMappings = columns}.SaveColumns(id)
+        File.WriteAllText(InputFile, csv)
+        File.Delete(OutputFile)
+        SharedValue("OutputFileName") = ""
+        SharedValue("InputFileName") = ""
+
+        Dim wizard As New frmImportWizard
+        wizard.Show()
+        Run(wizard, "btn1Next_Click", wizard, EventArgs.Empty)
+        Part(wizard, "tbInputFileName").Text = InputFile
+        Part(wizard, "tbOutputFileName").Text = OutputFile
+        Run(wizard, "btn2Next_Click", wizard, EventArgs.Empty)
+        Return wizard
+    End Function
+
+    Private Function Tab(ByVal wizard As frmImportWizard) As Integer
+        Return CType(Part(wizard, "TabControl1"), TabControl).SelectedIndex
+    End Function
+
+    Private Function Box(ByVal wizard As frmImportWizard, ByVal name As String) As CheckBox
+        Return Part(wizard, name)
+    End Function
+
+    <Fact>
+    Public Sub WizardConvertsTheTickedRecordsIntoTheImportFile()
+        Dim wizard As frmImportWizard = Preview(Weighings, WeighingColumns)
+        Assert.Equal(2, Tab(wizard))
+
+        Run(wizard, "btn3Next_Click", wizard, EventArgs.Empty)
+        Assert.Equal(3, Tab(wizard))
+        Assert.Equal("Animals (2)", Box(wizard, "cbAnimals").Text)
+        Assert.Equal("Weights (2)", Box(wizard, "cbWeights").Text)
+        Assert.True(Box(wizard, "cbWeights").Checked)
+        Assert.False(Box(wizard, "cbSales").Enabled)
+
+        Run(wizard, "btn4Finish_Click", wizard, EventArgs.Empty)
+        Assert.Equal(4, Tab(wizard))
+        Dim lines() As String = File.ReadAllLines(OutputFile)
+        Assert.Equal(4, lines.Length)
+        Assert.Equal(2, lines.Count(Function(l) l.StartsWith("Animal,")))
+        Assert.Equal(2, lines.Count(Function(l) l.StartsWith("AnimalPerformance,") AndAlso l.Contains(",Liveweight,W1,")))
+        Assert.DoesNotContain(lines, Function(l) l.Contains(",371,"))
+        Assert.Contains("Processed 2 Animals; 0 failed", CType(Part(wizard, "rtb_Results"), RichTextBox).Text)
+        Assert.Contains("Processed 2 Animal Weights; 0 failed", CType(Part(wizard, "rtb_Results"), RichTextBox).Text)
+        wizard.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AnUntickedTypeWritesNothing()
+        Dim wizard As frmImportWizard = Preview(Weighings, WeighingColumns)
+        Run(wizard, "btn3Next_Click", wizard, EventArgs.Empty)
+        Box(wizard, "cbAnimals").Checked = False
+        Run(wizard, "btn4Finish_Click", wizard, EventArgs.Empty)
+
+        Assert.All(File.ReadAllLines(OutputFile), Sub(l) Assert.StartsWith("AnimalPerformance,", l))
+        Assert.DoesNotContain("Animals", CType(Part(wizard, "rtb_Results"), RichTextBox).Text)
+        wizard.Close()
+    End Sub
+
+    <Fact>
+    Public Sub WithNothingMappedNoDataIsShownAndFinishIsOff()
+        Dim wizard As frmImportWizard = Preview(Weighings, {})
+        Run(wizard, "btn3Next_Click", wizard, EventArgs.Empty)
+
+        Assert.Equal(3, Tab(wizard))
+        Assert.True(CType(Part(wizard, "lbl_NoData"), Label).Visible)
+        Assert.False(CType(Part(wizard, "btn4Finish"), Button).Enabled)
+        Assert.False(Box(wizard, "cbWeights").Checked)
+        wizard.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ADateColumnAddedInThePreviewIsConverted()
+        Dim wizard As frmImportWizard = Preview("Tag,Weight,Obs" & vbLf & "A101,350,W1" & vbLf,
+                                                {New clColumnMapping(0, "Animal Tag"), New clColumnMapping(1, "Weight"), New clColumnMapping(2, "Obs Code")})
+        Answer(Function(f) TypeOf f Is frmAddDate,
+               Sub(f)
+                   CType(Part(f, "cbDateCol"), ComboBox).SelectedItem = "Weigh Date"
+                   CType(Part(f, "dtpRecordDate"), DateTimePicker).Value = New Date(2024, 2, 1)
+                   Run(f, "btnOK_Click", f, EventArgs.Empty)
+               End Sub)
+        Run(wizard, "btnAddDate_Click", wizard, EventArgs.Empty)
+        Dim grid As DataGridView = Part(wizard, "dgvSampleFile")
+        Assert.Equal("Weigh Date", grid.Columns(grid.Columns.Count - 1).HeaderText)
+
+        Run(wizard, "btn3Next_Click", wizard, EventArgs.Empty)
+        Run(wizard, "btn4Finish_Click", wizard, EventArgs.Empty)
+        Assert.Contains("," & New Date(2024, 2, 1).ToShortDateString & ",350,", File.ReadAllLines(OutputFile).Single(Function(l) l.StartsWith("AnimalPerformance,")))
+        wizard.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ATreatmentWithoutItsDateIsWarnedAndBackStaysInThePreview()
+        Dim wizard As frmImportWizard = Preview("Tag,Drug" & vbLf & "A101,Drench" & vbLf, {New clColumnMapping(0, "Animal Tag"), New clColumnMapping(1, "Treatment 1")})
+        Dim warnings As String = Nothing
+        Answer(Function(f) TypeOf f Is frmValidation,
+               Sub(f)
+                   warnings = CType(Part(f, "RichTextBox1"), RichTextBox).Text
+                   Run(f, "btnBack_Click", f, EventArgs.Empty)
+               End Sub)
+        Run(wizard, "btn3Next_Click", wizard, EventArgs.Empty)
+
+        Assert.Contains("A Treatment 1 column was specified but 'Treatment Date 1' was not", warnings)
+        Assert.Equal(2, Tab(wizard))
+        wizard.Close()
+    End Sub
+End Class
