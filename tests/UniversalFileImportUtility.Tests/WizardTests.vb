@@ -1,27 +1,25 @@
 Imports UniversalFileImportUtility
 
 Public Class WizardTests
-    Private ReadOnly InputFile As String = Path.Combine(AppDir, "wizard-in.csv")
-    Private ReadOnly OutputFile As String = Path.Combine(AppDir, "wizard-out.dat")
+    Friend Shared ReadOnly OutputFile As String = Path.Combine(AppDir, "wizard-out.dat")
 
     Private Const Weighings As String = "Tag,EID,Weight,Weigh Date,Obs" & vbLf &
         "A101,982000123456789,350,01/02/2024,W1" & vbLf &
         "A102,,362,01/02/2024,W1" & vbLf &
         ",,371,01/02/2024,W1" & vbLf
 
-    Private ReadOnly WeighingColumns As clColumnMapping() = {New clColumnMapping(0, "Animal Tag"), New clColumnMapping(1, "Elect ID (EID)"),
+    Friend Shared ReadOnly WeighingColumns As clColumnMapping() = {New clColumnMapping(0, "Animal Tag"), New clColumnMapping(1, "Elect ID (EID)"),
         New clColumnMapping(2, "Weight"), New clColumnMapping(3, "Weigh Date"), New clColumnMapping(4, "Obs Code")}
 
     ''' <summary>
     ''' Stores a template of the given columns, then takes the wizard through its first two steps
-    ''' to the preview of the CSV text.
+    ''' to the preview of the input file (for a workbook, of the sheet chosen in the files step).
     ''' </summary>
-    Private Function Preview(ByVal csv As String, ByVal columns As clColumnMapping()) As frmImportWizard
+    Friend Shared Function Preview(ByVal input As String, ByVal columns As clColumnMapping(), Optional ByVal format As clTemplateDetails.FileFormat = clTemplateDetails.FileFormat.Delimited, Optional ByVal sheet As String = "") As frmImportWizard
         ClearStore()
         Dim id As Guid = Guid.NewGuid
-        Dim created As New clTemplateDetails(id, "Weighings", "", clTemplateDetails.FileFormat.Delimited, ",", """", True, False, 0, "", Nothing)
+        Dim created As New clTemplateDetails(id, "Weighings", "", format, ",", """", True, False, 0, "Sheet1", Nothing)
         Call New clTemplateDetails With {.ColumnMappings = columns}.SaveColumns(id)
-        File.WriteAllText(InputFile, csv)
         File.Delete(OutputFile)
         SharedValue("OutputFileName") = ""
         SharedValue("InputFileName") = ""
@@ -29,23 +27,33 @@ Public Class WizardTests
         Dim wizard As New frmImportWizard
         wizard.Show()
         Run(wizard, "btn1Next_Click", wizard, EventArgs.Empty)
-        Part(wizard, "tbInputFileName").Text = InputFile
+        Part(wizard, "tbInputFileName").Text = input
         Part(wizard, "tbOutputFileName").Text = OutputFile
+        If sheet.Length > 0 Then
+            Run(wizard, "LoadExcelSheetNames")
+            CType(Part(wizard, "tbSheetName"), ComboBox).SelectedItem = sheet
+        End If
         Run(wizard, "btn2Next_Click", wizard, EventArgs.Empty)
         Return wizard
     End Function
 
-    Private Function Tab(ByVal wizard As frmImportWizard) As Integer
+    Private Shared Function Csv(ByVal text As String) As String
+        Dim input As String = Path.Combine(AppDir, "wizard-in.csv")
+        File.WriteAllText(input, text)
+        Return input
+    End Function
+
+    Friend Shared Function Tab(ByVal wizard As frmImportWizard) As Integer
         Return CType(Part(wizard, "TabControl1"), TabControl).SelectedIndex
     End Function
 
-    Private Function Box(ByVal wizard As frmImportWizard, ByVal name As String) As CheckBox
+    Friend Shared Function Box(ByVal wizard As frmImportWizard, ByVal name As String) As CheckBox
         Return Part(wizard, name)
     End Function
 
     <Fact>
     Public Sub WizardConvertsTheTickedRecordsIntoTheImportFile()
-        Dim wizard As frmImportWizard = Preview(Weighings, WeighingColumns)
+        Dim wizard As frmImportWizard = Preview(Csv(Weighings), WeighingColumns)
         Assert.Equal(2, Tab(wizard))
 
         Run(wizard, "btn3Next_Click", wizard, EventArgs.Empty)
@@ -69,7 +77,7 @@ Public Class WizardTests
 
     <Fact>
     Public Sub AnUntickedTypeWritesNothing()
-        Dim wizard As frmImportWizard = Preview(Weighings, WeighingColumns)
+        Dim wizard As frmImportWizard = Preview(Csv(Weighings), WeighingColumns)
         Run(wizard, "btn3Next_Click", wizard, EventArgs.Empty)
         Box(wizard, "cbAnimals").Checked = False
         Run(wizard, "btn4Finish_Click", wizard, EventArgs.Empty)
@@ -81,7 +89,7 @@ Public Class WizardTests
 
     <Fact>
     Public Sub WithNothingMappedNoDataIsShownAndFinishIsOff()
-        Dim wizard As frmImportWizard = Preview(Weighings, {})
+        Dim wizard As frmImportWizard = Preview(Csv(Weighings), {})
         Run(wizard, "btn3Next_Click", wizard, EventArgs.Empty)
 
         Assert.Equal(3, Tab(wizard))
@@ -93,7 +101,7 @@ Public Class WizardTests
 
     <Fact>
     Public Sub ADateColumnAddedInThePreviewIsConverted()
-        Dim wizard As frmImportWizard = Preview("Tag,Weight,Obs" & vbLf & "A101,350,W1" & vbLf,
+        Dim wizard As frmImportWizard = Preview(Csv("Tag,Weight,Obs" & vbLf & "A101,350,W1" & vbLf),
                                                 {New clColumnMapping(0, "Animal Tag"), New clColumnMapping(1, "Weight"), New clColumnMapping(2, "Obs Code")})
         Answer(Function(f) TypeOf f Is frmAddDate,
                Sub(f)
@@ -113,7 +121,7 @@ Public Class WizardTests
 
     <Fact>
     Public Sub ATreatmentWithoutItsDateIsWarnedAndBackStaysInThePreview()
-        Dim wizard As frmImportWizard = Preview("Tag,Drug" & vbLf & "A101,Drench" & vbLf, {New clColumnMapping(0, "Animal Tag"), New clColumnMapping(1, "Treatment 1")})
+        Dim wizard As frmImportWizard = Preview(Csv("Tag,Drug" & vbLf & "A101,Drench" & vbLf), {New clColumnMapping(0, "Animal Tag"), New clColumnMapping(1, "Treatment 1")})
         Dim warnings As String = Nothing
         Answer(Function(f) TypeOf f Is frmValidation,
                Sub(f)
