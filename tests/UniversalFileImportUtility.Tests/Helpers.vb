@@ -88,3 +88,13 @@ Module Dialogs
         Return Function() said
     End Function
 End Module
+
+Module Answers
+    ''' <summary>
+    ''' Clicks the button of that text on the next message box.
+    ''' </summary>
+    Public Sub ClickOnMessageBox(ByVal button As String)
+        Answer(Function(f) f.GetType().Name = "MessageBoxForm",
+               Sub(f) f.Controls.OfType(Of Button)().Single(Function(b) b.Text.Replace("&", "") = button).PerformClick())
+    End Sub
+End Module

@@ -93,4 +93,32 @@ Public Class TemplateTests
         Assert.Equal("True", saved.SkipFirstRow)
         Assert.Equal({"0 Animal Tag", "1 Elect ID (EID)", "2 Weight", "3 Weigh Date"}, saved.ColumnMappings.Select(Function(m) m.ColumnNo & " " & m.ColumnMappedTo))
     End Sub
+    <Fact>
+    Public Sub TemplateMaintenanceAddsATemplateOpensItAndDeletesItWhenConfirmed()
+        Dim maintenance As New frmTemplateMaintenance
+        maintenance.Show()
+        Dim grid As DataGridView = Part(maintenance, "dgvTemplates")
+        Assert.Equal(0, grid.Rows.Count)
+
+        Dim opened As frmEditTemplate = Nothing
+        Answer(Function(f) TypeOf f Is frmAddNew,
+               Sub(f)
+                   Part(f, "tbName").Text = "Calvings"
+                   Run(f, "btnOK_Click", f, EventArgs.Empty)
+                   Answer(Function(g) TypeOf g Is frmEditTemplate,
+                          Sub(g)
+                              opened = g
+                              g.Close()
+                          End Sub)
+               End Sub)
+        Run(maintenance, "tsbAddNew_Click", maintenance, EventArgs.Empty)
+        Assert.Equal("Calvings", CType(Part(opened, "tbName"), TextBox).Text)
+        Assert.Equal("Calvings", grid.Rows(0).Cells("FT_Name").Value)
+
+        ClickOnMessageBox("Yes")
+        Run(maintenance, "tsbDelete_Click", maintenance, EventArgs.Empty)
+        Assert.Equal(0, grid.Rows.Count)
+        Assert.Empty(New clTemplateDetails().GetHeaders().Rows)
+        maintenance.Close()
+    End Sub
 End Class

@@ -134,4 +134,19 @@ Public Class WizardTests
         Assert.Equal(2, Tab(wizard))
         wizard.Close()
     End Sub
+    <Fact>
+    Public Sub StartedByHerdMasterTheFilesAreFilledInAndTheLastButtonImports()
+        Dim wizard As frmImportWizard = Preview(Csv(Weighings), WeighingColumns)
+        wizard.Close()
+        SharedValue("OutputFileName") = OutputFile
+        SharedValue("InputFileName") = Path.Combine(AppDir, "wizard-in.csv")
+        wizard = New frmImportWizard
+        wizard.Show()
+        Assert.Equal("Import", CType(Part(wizard, "btn5Finish"), Button).Text)
+        Run(wizard, "btn1Next_Click", wizard, EventArgs.Empty)
+        Assert.Equal(1, Tab(wizard))
+        Assert.Equal(OutputFile, Part(wizard, "tbOutputFileName").Text)
+        Assert.Equal(Path.Combine(AppDir, "wizard-in.csv"), Part(wizard, "tbInputFileName").Text)
+        wizard.Close()
+    End Sub
 End Class
