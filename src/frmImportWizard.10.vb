@@ -437,29 +437,35 @@ Partial Public Class frmImportWizard
         Next
 
         Dim found As Integer = 0
-        found += ShowCount(cbAnimals, "Animals", CheckForAnimals())
-        found += ShowCount(cbAnimalNotes, "Animal Notes", CheckForAnimalNote())
-        found += ShowCount(cbContacts, "Contacts", CheckForContacts())
-        found += ShowCount(cbContactNotes, "Contact Notes", CheckForContactNotes())
-        found += ShowCount(cbMovements, "Movements", CheckForMovements())
-        found += ShowCount(cbProcedures, "Procedures", CheckForProcedures())
-        found += ShowCount(cbTraits, "Traits", CheckForTraits())
-        found += ShowCount(cbWeights, "Weights", CheckForWeights())
-        found += ShowCount(cbSales, "Sales", CheckForAnimalSales())
-        found += ShowCount(cbPurchases, "Purchases", CheckForAnimalPurchases())
-        found += ShowCount(cbWorksheets, "Worksheets", CheckForAnimalWorksheets())
-        found += ShowCount(cbMatings, "Matings", CheckForAnimalMatings())
-        found += ShowCount(cbPregTest, "Preg Tests", CheckForAnimalPregTests())
+        For Each RecordType In RecordTypes()
+            Dim count As Integer = RecordType.Count()
+            RecordType.Box.Text = RecordType.Name & " (" & count.ToString & ")"
+            RecordType.Box.Checked = count > 0
+            RecordType.Box.Enabled = count > 0
+            found += count
+        Next
 
         lbl_NoData.Visible = (found = 0)
         btn4Finish.Enabled = (found > 0)
     End Sub
 
-    Private Function ShowCount(ByVal cb As CheckBox, ByVal RecordType As String, ByVal Count As Integer) As Integer
-        cb.Text = RecordType & " (" & Count.ToString & ")"
-        cb.Checked = Count > 0
-        cb.Enabled = Count > 0
-        Return Count
+    ''' <summary>
+    ''' Each record type with its box on the summary step, its count and its conversion.
+    ''' </summary>
+    Private Function RecordTypes() As (Box As CheckBox, Name As String, Count As Func(Of Integer), Convert As Func(Of String))()
+        Return {(cbAnimals, "Animals", AddressOf CheckForAnimals, AddressOf ConvertAnimals),
+                (cbAnimalNotes, "Animal Notes", AddressOf CheckForAnimalNote, AddressOf ConvertAnimalNotes),
+                (cbContacts, "Contacts", AddressOf CheckForContacts, AddressOf ConvertContacts),
+                (cbContactNotes, "Contact Notes", AddressOf CheckForContactNotes, AddressOf ConvertContactNotes),
+                (cbMovements, "Movements", AddressOf CheckForMovements, AddressOf ConvertAnimalMovements),
+                (cbProcedures, "Procedures", AddressOf CheckForProcedures, AddressOf ConvertAnimalProcedures),
+                (cbTraits, "Traits", AddressOf CheckForTraits, AddressOf ConvertAnimalTraits),
+                (cbWeights, "Weights", AddressOf CheckForWeights, AddressOf ConvertAnimalWeights),
+                (cbSales, "Sales", AddressOf CheckForAnimalSales, AddressOf ConvertAnimalSales),
+                (cbPurchases, "Purchases", AddressOf CheckForAnimalPurchases, AddressOf ConvertAnimalPurchases),
+                (cbWorksheets, "Worksheets", AddressOf CheckForAnimalWorksheets, AddressOf ConvertAnimalWorksheets),
+                (cbMatings, "Matings", AddressOf CheckForAnimalMatings, AddressOf ConvertAnimalMatings),
+                (cbPregTest, "Preg Tests", AddressOf CheckForAnimalPregTests, AddressOf ConvertAnimalPregTests)}
     End Function
 
     Private Sub btn4back_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn4back.Click
@@ -472,19 +478,13 @@ Partial Public Class frmImportWizard
     Private Sub btn4Finish_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn4Finish.Click
         TextToFile = ""
         rtb_Results.Clear()
-        RunConvert(cbAnimals, "Animals", AddressOf ConvertAnimals)
-        RunConvert(cbAnimalNotes, "Animal Notes", AddressOf ConvertAnimalNotes)
-        RunConvert(cbContacts, "Contacts", AddressOf ConvertContacts)
-        RunConvert(cbContactNotes, "Contact Notes", AddressOf ConvertContactNotes)
-        RunConvert(cbMovements, "Movements", AddressOf ConvertAnimalMovements)
-        RunConvert(cbProcedures, "Procedures", AddressOf ConvertAnimalProcedures)
-        RunConvert(cbTraits, "Traits", AddressOf ConvertAnimalTraits)
-        RunConvert(cbWeights, "Weights", AddressOf ConvertAnimalWeights)
-        RunConvert(cbSales, "Sales", AddressOf ConvertAnimalSales)
-        RunConvert(cbPurchases, "Purchases", AddressOf ConvertAnimalPurchases)
-        RunConvert(cbWorksheets, "Worksheets", AddressOf ConvertAnimalWorksheets)
-        RunConvert(cbMatings, "Matings", AddressOf ConvertAnimalMatings)
-        RunConvert(cbPregTest, "Preg Tests", AddressOf ConvertAnimalPregTests)
+        For Each RecordType In RecordTypes()
+            If RecordType.Box.Checked Then
+                lblCurrentActivity.Text = "Current Activity: Converting " & RecordType.Name
+                lblCurrentActivity.Refresh()
+                rtb_Results.AppendText(RecordType.Convert() & vbNewLine)
+            End If
+        Next
         lblCurrentActivity.Text = "Current Activity:"
 
         Try
@@ -494,14 +494,6 @@ Partial Public Class frmImportWizard
             Exit Sub
         End Try
         ShowTab(4)
-    End Sub
-
-    Private Sub RunConvert(ByVal cb As CheckBox, ByVal RecordType As String, ByVal Convert As Func(Of String))
-        If cb.Checked Then
-            lblCurrentActivity.Text = "Current Activity: Converting " & RecordType
-            lblCurrentActivity.Refresh()
-            rtb_Results.AppendText(Convert() & vbNewLine)
-        End If
     End Sub
 
     ''' <summary>
