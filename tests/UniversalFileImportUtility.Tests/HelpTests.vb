@@ -25,12 +25,15 @@ Public Class HelpTests
         Dim starts As New List(Of Integer)
         AddHandler document.PrintPage, Sub(s, e) starts.Add(Part(help, "checkPrint"))
         document.PrintController = New PreviewPrintController
-        document.Print()
+        Try
+            document.Print()
+        Finally
+            help.Close()
+        End Try
 
         Assert.True(starts.Count > 1)
         Assert.Equal(box.TextLength, starts.Last())
         Assert.Equal(starts.OrderBy(Function(i) i), starts)
         Assert.Equal(starts.Count, starts.Distinct().Count())
-        help.Close()
     End Sub
 End Class
