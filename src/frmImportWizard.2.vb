@@ -202,8 +202,8 @@ Partial Public Class frmImportWizard
         End Try
 
         ' File names given on the command line are filled in for the user.
-        If Not IsNothing(OutputFileName) AndAlso OutputFileName.Length > 0 Then tbOutputFileName.Text = OutputFileName
-        If Not IsNothing(InputFileName) AndAlso InputFileName.Length > 0 Then tbInputFileName.Text = InputFileName
+        If OutputFileName.Length > 0 Then tbOutputFileName.Text = OutputFileName
+        If InputFileName.Length > 0 Then tbInputFileName.Text = InputFileName
         ShowTab(1)
     End Sub
 
