@@ -236,6 +236,7 @@ Public Class clTemplateDetails
                     .ReadXml(My.Application.Info.DirectoryPath & "\Data\Templates.xml")
                 Catch ex As Exception
                     e = ex
+                    If StoreHoldsData() Then Throw
                 End Try
                 Dim dr As DataRow = .Tables(0).Rows.Find(currentGUID)
                 dr(1) = Me.Name
@@ -251,6 +252,7 @@ Public Class clTemplateDetails
 
         Catch Ex As Exception
             MsgBox(Ex.Message)
+            Exit Sub
         End Try
         ' With no mappings set, only the template row is written and the stored mappings of this
         ' template stay as they are.
@@ -313,6 +315,7 @@ Public Class clTemplateDetails
                     .ReadXml(My.Application.Info.DirectoryPath & "\Data\Templates.xml")
                 Catch ex As Exception
                     e = ex
+                    If StoreHoldsData() Then Throw
                 End Try
 
             End With
@@ -362,6 +365,7 @@ Public Class clTemplateDetails
                     .ReadXml(My.Application.Info.DirectoryPath & "\Data\Templates.xml")
                 Catch ex As Exception
                     e = ex
+                    If StoreHoldsData() Then Throw
                 End Try
                 ' Row values follow the same column positions as in LoadDetails.
                 Dim o(9) As Object
@@ -380,6 +384,7 @@ Public Class clTemplateDetails
 
         Catch Ex As Exception
             MsgBox(Ex.Message)
+            Exit Sub
         End Try
         If ColumnMappings Is Nothing Then
             TT_DS.WriteXml(My.Application.Info.DirectoryPath & "\Data\Templates.xml")
@@ -388,7 +393,9 @@ Public Class clTemplateDetails
         End If
         Try
             With TT_DS
-                .Tables(1).Rows.Add(ColumnMappings)
+                For Each cm In ColumnMappings
+                    .Tables(1).Rows.Add(Me.GID, cm.ColumnNo, cm.ColumnMappedTo)
+                Next
                 .WriteXml(My.Application.Info.DirectoryPath & "\Data\Templates.xml")
             End With
 
@@ -450,6 +457,7 @@ Public Class clTemplateDetails
                     .ReadXml(My.Application.Info.DirectoryPath & "\Data\Templates.xml")
                 Catch ex As Exception
                     e = ex
+                    If StoreHoldsData() Then Throw
                 End Try
                 Dim dr As DataRow = .Tables(0).Rows.Find(nGID)
                 ' Remove takes the row out of the table entirely, so it is absent from the written
@@ -459,6 +467,7 @@ Public Class clTemplateDetails
             End With
         Catch ex As Exception
             MsgBox(ex.Message)
+            Exit Sub
         End Try
 
         'and remove all column mappings
@@ -487,6 +496,15 @@ Public Class clTemplateDetails
         End Try
         TT_DS.Dispose()
     End Sub
+
+    ''' <summary>
+    ''' Only a missing or blank store reads as empty. One that holds data but can't be read is left
+    ''' as it is: its read error is passed on, and the caller writes nothing back.
+    ''' </summary>
+    Private Shared Function StoreHoldsData() As Boolean
+        Dim StorePath As String = My.Application.Info.DirectoryPath & "\Data\Templates.xml"
+        Return My.Computer.FileSystem.FileExists(StorePath) AndAlso My.Computer.FileSystem.ReadAllText(StorePath).Length > 0
+    End Function
 
 #End Region
 

@@ -54,7 +54,7 @@ Partial Public Class frmEditTemplate
             My.Settings.Save()
         End If
 
-        If EditTemplate.ToString.Length > 0 Then
+        If EditTemplate <> Guid.Empty Then
             'Load the template details.
             LoadDetails()
         Else

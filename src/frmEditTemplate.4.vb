@@ -5,15 +5,18 @@ Partial Public Class frmEditTemplate
     Private Sub LoadColumnMappings()
 
         If FileLoaded = True Then
-            For Each AColumn As clColumnMapping In ColumnMaps
-                Try
-                    ' A saved column number can be past the last column of this sample file. That
-                    ' mapping is skipped, and the remaining ones are still applied.
-                    dgvSampleFile.Columns(AColumn.ColumnNo).HeaderText = AColumn.ColumnMappedTo
-                Catch ex As Exception
-                    'pass
-                End Try
-            Next
+            ' A template that was not found has no mappings, and the file's own headers stay.
+            If IsNothing(ColumnMaps) = False Then
+                For Each AColumn As clColumnMapping In ColumnMaps
+                    Try
+                        ' A saved column number can be past the last column of this sample
+                        ' file. That mapping is skipped, and the remaining ones are still applied.
+                        dgvSampleFile.Columns(AColumn.ColumnNo).HeaderText = AColumn.ColumnMappedTo
+                    Catch ex As Exception
+                        'pass
+                    End Try
+                Next
+            End If
 
         Else
             'Load Up Columns With No MAppings 
@@ -113,9 +116,9 @@ Partial Public Class frmEditTemplate
             Dim importProp As String = "Extended Properties=" & Chr(34) & "Excel 8.0;HDR=" & HasHeaderText & ";IMEX=1" & Chr(34)
 
             'Set Connection String depending on file type 
-            If FileN.EndsWith(".xlsx") Then
+            If FileN.EndsWith(".xlsx", StringComparison.OrdinalIgnoreCase) Then
 
-                importProp = "Extended Properties=" & Chr(34) & "Excel 12.0;HDR=" & HasHeaderText & ";IMEX=2" & Chr(34)
+                importProp = "Extended Properties=" & Chr(34) & "Excel 12.0;HDR=" & HasHeaderText & ";IMEX=1" & Chr(34)
                 xlCnt = New System.Data.OleDb.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source='" & FileN & " '; " & importProp)
             Else
                 xlCnt = New System.Data.OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; Data Source='" & FileN & " '; " & importProp)
@@ -217,88 +220,88 @@ Partial Public Class frmEditTemplate
             Dim ColNames() As String
 
             Dim LineTxt As String = ""
-            Dim SrCSV As System.IO.StreamReader = My.Computer.FileSystem.OpenTextFileReader(FileN)
-            LineTxt = SrCSV.ReadLine()
-
             Dim iCnt As Integer = 0
-            Try
-                If CInt(Me.tbLinesToSkip.Text) > 0 Then
-                    For iCnt = 1 To CInt(Me.tbLinesToSkip.Text)
-                        LineTxt = SrCSV.ReadLine()
-                    Next
-                End If
-            Catch ex As Exception
-            End Try
-
-            Dim LastCol As Integer = 0
-
-            ' Only the first character of the delimiter text is used, and the first kept line
-            ' fixes the column count. For example "123,456,78" gives LastCol = 2, which is three
-            ' columns.
-            Dim ColVals() As String = LineTxt.Split(CChar(Me.tbRowDelimiter.Text))
-            LastCol = ColVals.Length - 1
-
-
-            ReDim ColNames(LastCol)
-
-            'Add Columns based on the Last col number found above 
-            For iCnt = 0 To LastCol
-                dt.Columns.Add("Col" & iCnt.ToString)
-                ColNames(iCnt) = " "
-            Next
-
-            If Me.cbColNames.Checked = True Then
-                ' The header names come from the same line that fixed the column count, so their
-                ' indexes always line up with the grid columns. The next line becomes the first
-                ' data row.
-                ColNames = LineTxt.Split(CChar(Me.tbRowDelimiter.Text))
+            Using SrCSV As System.IO.StreamReader = My.Computer.FileSystem.OpenTextFileReader(FileN)
                 LineTxt = SrCSV.ReadLine()
-            End If
 
-            ' ReadLine returns Nothing at end of stream, so a file with only a header row adds no
-            ' data rows.
-            Dim AtEOF As Boolean = IsNothing(LineTxt)
-
-
-            Do While AtEOF = False
                 Try
-
-                    ColVals = LineTxt.Split(CChar(Me.tbRowDelimiter.Text))
-                    If Me.tbTextQualifier.Text.Length > 0 Then
-                        For iCnt = 0 To LastCol
-                            If iCnt < ColVals.Length Then
-                                ' The split happens before the qualifier is removed, and the
-                                ' qualifier is removed from every position in the field, not only
-                                ' the ends.
-                                ColVals(iCnt) = ColVals(iCnt).Replace(Me.tbTextQualifier.Text, "")
-                            End If
+                    If CInt(Me.tbLinesToSkip.Text) > 0 Then
+                        For iCnt = 1 To CInt(Me.tbLinesToSkip.Text)
+                            LineTxt = SrCSV.ReadLine()
                         Next
-                    End If
-                    'If the Row has too many delimiters (is longer than the number of cols) then the system failed to add it to the Datatable
-                    If ColVals.Length <> LastCol + 1 Then
-                        'Workaround to ensure all cols are added regardless of missing or extra delimiters 
-                        Dim newRow(LastCol) As Object
-                        For iCnt = 0 To LastCol
-                            If iCnt < ColVals.Length Then
-                                newRow(iCnt) = ColVals(iCnt)
-                            Else
-                                newRow(iCnt) = ""
-                            End If
-                        Next
-                        dt.Rows.Add(newRow)
-                    Else
-                        dt.Rows.Add(ColVals)
-                    End If
-
-                    If SrCSV.EndOfStream = False Then
-                        LineTxt = SrCSV.ReadLine()
-                    Else
-                        AtEOF = True
                     End If
                 Catch ex As Exception
                 End Try
-            Loop
-            SrCSV.Dispose()
+
+                Dim LastCol As Integer = 0
+
+                ' Only the first character of the delimiter text is used, and the first kept line
+                ' fixes the column count. For example "123,456,78" gives LastCol = 2, which is three
+                ' columns.
+                Dim ColVals() As String = SplitFields(LineTxt, CChar(Me.tbRowDelimiter.Text), Me.tbTextQualifier.Text)
+                LastCol = ColVals.Length - 1
+
+
+                ReDim ColNames(LastCol)
+
+                'Add Columns based on the Last col number found above 
+                For iCnt = 0 To LastCol
+                    dt.Columns.Add("Col" & iCnt.ToString)
+                    ColNames(iCnt) = " "
+                Next
+
+                If Me.cbColNames.Checked = True Then
+                    ' The header names come from the same line that fixed the column count, so their
+                    ' indexes always line up with the grid columns. The next line becomes the first
+                    ' data row.
+                    ColNames = SplitFields(LineTxt, CChar(Me.tbRowDelimiter.Text), Me.tbTextQualifier.Text)
+                    LineTxt = SrCSV.ReadLine()
+                End If
+
+                ' ReadLine returns Nothing at end of stream, so a file with only a header row adds no
+                ' data rows.
+                Dim AtEOF As Boolean = IsNothing(LineTxt)
+
+
+                Do While AtEOF = False
+                    Try
+
+                        ColVals = SplitFields(LineTxt, CChar(Me.tbRowDelimiter.Text), Me.tbTextQualifier.Text)
+                        If Me.tbTextQualifier.Text.Length > 0 Then
+                            For iCnt = 0 To LastCol
+                                If iCnt < ColVals.Length Then
+                                    ' The split happens before the qualifier is removed, and the
+                                    ' qualifier is removed from every position in the field, not only
+                                    ' the ends.
+                                    ColVals(iCnt) = ColVals(iCnt).Replace(Me.tbTextQualifier.Text, "")
+                                End If
+                            Next
+                        End If
+                        'If the Row has too many delimiters (is longer than the number of cols) then the system failed to add it to the Datatable
+                        If ColVals.Length <> LastCol + 1 Then
+                            'Workaround to ensure all cols are added regardless of missing or extra delimiters 
+                            Dim newRow(LastCol) As Object
+                            For iCnt = 0 To LastCol
+                                If iCnt < ColVals.Length Then
+                                    newRow(iCnt) = ColVals(iCnt)
+                                Else
+                                    newRow(iCnt) = ""
+                                End If
+                            Next
+                            dt.Rows.Add(newRow)
+                        Else
+                            dt.Rows.Add(ColVals)
+                        End If
+
+                        If SrCSV.EndOfStream = False Then
+                            LineTxt = SrCSV.ReadLine()
+                        Else
+                            AtEOF = True
+                        End If
+                    Catch ex As Exception
+                    End Try
+                Loop
+            End Using
 
             Me.dgvSampleFile.DataSource = dt
             If Me.cbColNames.Checked = True Then
@@ -417,6 +420,7 @@ Partial Public Class frmEditTemplate
     Private Sub tsbHelp_Click(sender As Object, e As EventArgs) Handles tsbHelp.Click
         Dim HelpFrom As New frmHelp()
         HelpFrom.ShowDialog()
+        HelpFrom.Dispose()
     End Sub
 
     Private Sub tsbClose_Click(sender As Object, e As EventArgs) Handles tsbClose.Click
@@ -476,9 +480,8 @@ Partial Public Class frmEditTemplate
         OpenFileDialog1.Filter = "Input File (*.xls;*.xlsx;*.csv;*.txt;*.dat)|*.xls;*.xlsx;*.csv;*.txt;*.dat|All files (*.*)|*.*"
 
         OpenFileDialog1.FileName = My.Settings.LastFileName
-        OpenFileDialog1.ShowDialog()
 
-        If OpenFileDialog1.FileName.Length > 0 Then
+        If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
             ' This splits the path at the last backslash. For example "C:\in\a.csv" gives "C:\in\"
             ' and "a.csv".
             My.Settings.InitialDirectory = OpenFileDialog1.FileName.Substring(0, OpenFileDialog1.FileName.LastIndexOf("\") + 1)
@@ -508,15 +511,18 @@ Partial Public Class frmEditTemplate
         ' This starts an Excel instance over COM, so it needs Excel installed. It is closed
         ' without saving and quit afterwards.
         XlAPP = CreateObject("Excel.Application")
-        XlBook = XlAPP.Workbooks.Open(PrmExcelPath)
-        ' Excel does not allow "*" in a sheet name, so it is used as the separator. The trailing
-        ' "*" leaves an empty last element, which LoadExcelSheetNames filters out.
-        For Each DummySht In XlBook.Worksheets
-            StrSheetName = StrSheetName & DummySht.Name & "*"
-        Next
+        Try
+            XlBook = XlAPP.Workbooks.Open(PrmExcelPath)
+            ' Excel does not allow "*" in a sheet name, so it is used as the separator. The
+            ' trailing "*" leaves an empty last element, which LoadExcelSheetNames filters out.
+            For Each DummySht In XlBook.Worksheets
+                StrSheetName = StrSheetName & DummySht.Name & "*"
+            Next
 
-        XlBook.Close(False)
-        XlAPP.Quit()
+            XlBook.Close(False)
+        Finally
+            XlAPP.Quit()
+        End Try
         XlAPP = Nothing
         XlBook = Nothing
         DummySht = Nothing

@@ -66,6 +66,7 @@ Partial Public Class frmEditTemplate
     ''' CurrentSelColumn equals CurrentSelColumn itself.
     ''' </summary>
     Private Sub NoneToolStripMenuItem_Click(sender As Object, e As System.EventArgs) Handles NoneToolStripMenuItem.Click
+        SaveRequired = True
         dgvSampleFile.Columns(CurrentSelColumn).HeaderText = "Col " + dgvSampleFile.Columns(CurrentSelColumn).Index.ToString
     End Sub
 

@@ -118,7 +118,7 @@ Public Class frmTemplateMaintenance
                 FillDT()
 
             Catch ex As Exception
-
+                MsgBox(ex.Message)
             End Try
 
         End If

@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Module-level settings shared across the whole process. Each property holds a single value that
-''' any caller can read or overwrite.
+''' any caller can read or overwrite. SplitFields serves both readers of delimited files.
 ''' </summary>
 Module modGlobal
     ''' <summary>
@@ -107,5 +107,26 @@ Module modGlobal
             _CalledFromHerdMASTER = Value
         End Set
     End Property
+
+    ''' <summary>
+    ''' Splits a line of a delimited file at each delimiter that stands outside a pair of text
+    ''' qualifiers, so 1,"Smith, J",3 gives 1, "Smith, J" and 3. The qualifiers are kept for the
+    ''' caller to strip; with no qualifier this is a plain Split.
+    ''' </summary>
+    Public Function SplitFields(ByVal Line As String, ByVal Delimiter As Char, ByVal Qualifier As String) As String()
+        Dim Fields As New List(Of String)
+        Dim Start As Integer = 0
+        Dim Quoted As Boolean = False
+        For i As Integer = 0 To Line.Length - 1
+            If Qualifier.Length > 0 AndAlso Line(i) = Qualifier(0) Then
+                Quoted = Not Quoted
+            ElseIf Line(i) = Delimiter AndAlso Not Quoted Then
+                Fields.Add(Line.Substring(Start, i - Start))
+                Start = i + 1
+            End If
+        Next
+        Fields.Add(Line.Substring(Start))
+        Return Fields.ToArray
+    End Function
 
 End Module

@@ -27,15 +27,25 @@ Module Helpers
     End Sub
 
     ''' <summary>
-    ''' A fresh, empty template store beside the program, as frmMain's load leaves it.
+    ''' A fresh, empty template store beside the program, as frmMain's load leaves it: no text but
+    ''' the byte order mark.
     ''' </summary>
     Public Sub ClearStore()
-        File.WriteAllText(Path.Combine(AppDir, "Data", "Templates.xml"), "")
+        File.WriteAllBytes(Path.Combine(AppDir, "Data", "Templates.xml"), Text.Encoding.UTF8.GetPreamble())
     End Sub
 
     Public Function Fixture(ByVal name As String) As String
         Return Path.Combine(AppDir, "Data", name)
     End Function
+
+    ''' <summary>
+    ''' The program's user settings (My.Settings), read and set by name.
+    ''' </summary>
+    Public ReadOnly Property Settings As Object
+        Get
+            Return GetType(UniversalFileImportUtility.frmMain).Assembly.GetType("UniversalFileImportUtility.My.MySettings").GetProperty("Default").GetValue(Nothing)
+        End Get
+    End Property
 End Module
 
 Module Globals
@@ -81,11 +91,33 @@ Module Dialogs
         Dim said As String = Nothing
         Answer(Function(f) f.GetType().Name = "MessageBoxForm",
                Sub(f)
-                   ' The box draws its text itself, so it is read from the form's own string fields.
-                   said = String.Join(" ", f.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) x.GetValue(f)))
+                   said = TextOf(f)
                    f.Close()
                End Sub)
         Return Function() said
+    End Function
+
+    ''' <summary>
+    ''' Runs the action, closing a message box that it shows, and returns what the box said, or
+    ''' Nothing when it showed none.
+    ''' </summary>
+    Public Function MessageDuring(ByVal action As Action) As String
+        Dim said As String = Nothing
+        Dim closer As Timer = Answer(Function(f) f.GetType().Name = "MessageBoxForm",
+                                     Sub(f)
+                                         said = TextOf(f)
+                                         f.Close()
+                                     End Sub)
+        action()
+        closer.Stop()
+        Return said
+    End Function
+
+    ''' <summary>
+    ''' The box draws its text itself, so it is read from the form's own string fields.
+    ''' </summary>
+    Private Function TextOf(ByVal box As Form) As String
+        Return String.Join(" ", box.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) x.GetValue(box)))
     End Function
 End Module
 

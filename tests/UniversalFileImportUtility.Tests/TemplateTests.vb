@@ -53,6 +53,36 @@ Public Class TemplateTests
     End Sub
 
     <Fact>
+    Public Sub MappingsGivenWhenATemplateIsCreatedAreStored()
+        Dim id As Guid = Guid.NewGuid
+        Assert.Null(MessageDuring(Sub()
+                                      Dim created As New clTemplateDetails(id, "Weights", "", clTemplateDetails.FileFormat.Delimited, ",", """", True, False, 0, "",
+                                                                           {New clColumnMapping(0, "Animal Tag"), New clColumnMapping(2, "Weight")})
+                                  End Sub))
+        Assert.Equal({"0 Animal Tag", "2 Weight"}, New clTemplateDetails(id).ColumnMappings.Select(Function(m) m.ColumnNo & " " & m.ColumnMappedTo))
+    End Sub
+
+    ''' <summary>
+    ''' A store cut off half way, as an interrupted write leaves it: adding, saving, saving columns
+    ''' and removing each say so and leave the file as it is.
+    ''' </summary>
+    <Fact>
+    Public Sub AStoreThatCannotBeReadIsNotWrittenOver()
+        Dim id As Guid = Guid.NewGuid
+        Dim created As New clTemplateDetails(id, "Weights", "", clTemplateDetails.FileFormat.Delimited, ",", """", True, False, 0, "", Nothing)
+        Dim store As String = Path.Combine(AppDir, "Data", "Templates.xml")
+        Dim broken As String = File.ReadAllText(store).Substring(0, 100)
+        File.WriteAllText(store, broken)
+
+        Dim changes As New clTemplateDetails With {.Name = "Births", .Desc = "", .RowDelimiter = ",", .TextQualifier = "", .SheetName = ""}
+        Dim columns As New clTemplateDetails With {.ColumnMappings = {New clColumnMapping(1, "Sex")}}
+        For Each change As Action In {Sub() changes.AddRow(), Sub() changes.SaveChanges(id), Sub() columns.SaveColumns(id), Sub() changes.RemoveTemplate(id)}
+            Assert.NotNull(MessageDuring(change))
+            Assert.Equal(broken, File.ReadAllText(store))
+        Next
+    End Sub
+
+    <Fact>
     Public Sub AddNewRefusesANameInUseAndTakesAFreeOne()
         Dim existing As New clTemplateDetails(Guid.NewGuid, "Weights", "", clTemplateDetails.FileFormat.Delimited, ",", "", True, False, 0, "", Nothing)
         Dim add As New frmAddNew
@@ -92,6 +122,40 @@ Public Class TemplateTests
         Dim saved As New clTemplateDetails(id)
         Assert.Equal("True", saved.SkipFirstRow)
         Assert.Equal({"0 Animal Tag", "1 Elect ID (EID)", "2 Weight", "3 Weigh Date"}, saved.ColumnMappings.Select(Function(m) m.ColumnNo & " " & m.ColumnMappedTo))
+    End Sub
+
+    <Fact>
+    Public Sub ASampleLoadsForATemplateWhoseNameWasCleared()
+        ' A template saved with its name cleared loads with blank fields and no mappings at all.
+        Dim id As Guid = Guid.NewGuid
+        Dim created As New clTemplateDetails(id, "", "", clTemplateDetails.FileFormat.Delimited, ",", """", True, False, 0, "", Nothing)
+        Dim edit As New frmEditTemplate With {.EditTemplate = id}
+        edit.Show()
+        Part(edit, "tbSampleFileName").Text = Fixture("weights.csv")
+        Assert.Null(MessageDuring(Sub() Part(edit, "cbFileFormat").Text = "Delimited"))
+        Part(edit, "tbRowDelimiter").Text = ","
+
+        Assert.False(CType(Part(edit, "RichTextBox1"), RichTextBox).Visible)
+        Assert.Equal(5, CType(Part(edit, "dgvSampleFile"), DataGridView).Columns.Count)
+        SetPart(edit, "SaveRequired", False)
+        edit.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ACancelledSampleFileChoiceKeepsTheSampleAndItsFolder()
+        Dim id As Guid = Guid.NewGuid
+        Dim created As New clTemplateDetails(id, "Weights", "", clTemplateDetails.FileFormat.Delimited, ",", """", True, False, 0, "", Nothing)
+        Dim edit As New frmEditTemplate With {.EditTemplate = id, .SampleFile = Fixture("weights.csv")}
+        edit.Show()
+        Settings("InitialDirectory") = AppDir
+        Settings("LastFileName") = "weights.csv"
+
+        Answer(Function(f) f.GetType().Name = "DialogForm", Sub(f) f.Close())
+        Run(edit, "btnFileChooser_Click", edit, EventArgs.Empty)
+        Assert.Equal(Fixture("weights.csv"), Part(edit, "tbSampleFileName").Text)
+        Assert.Equal(AppDir, Settings("InitialDirectory"))
+        SetPart(edit, "SaveRequired", False)
+        edit.Close()
     End Sub
     <Fact>
     Public Sub TemplateMaintenanceAddsATemplateOpensItAndDeletesItWhenConfirmed()
