@@ -8,9 +8,9 @@ Public Class frmAddObsCode
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
 
-        ' Either control holding text passes this check, even a hidden one, so text left from an
-        ' earlier choice counts.
-        If TextBox1.Text.Length > 0 Or cmbContactActive.Text.Length > 0 Then
+        ' Only the control shown for the chosen type counts, so text left from an earlier choice
+        ' does not.
+        If (ComboBox1.Text = "Contact Active" And cmbContactActive.Text.Length > 0) Or (ComboBox1.Text <> "Contact Active" And TextBox1.Text.Length > 0) Then
             TypeofCodeToAdd = ComboBox1.Text
             ' Only "Contact Active" takes its value from the True/False list. Every other type
             ' uses TextBox1.
@@ -74,7 +74,7 @@ Public Class frmAddObsCode
         End If
 
         If ComboBox1.Text = "Contact Active" Then
-            Label2.Visible = False
+            Label2.Visible = True
             TextBox1.Visible = False
             Label2.Text = "Active?:"
             cmbContactActive.Visible = True

@@ -533,6 +533,7 @@ Partial Public Class frmImportWizard
     Private Sub ShowHelp()
         Dim FormHelp As New frmHelp
         FormHelp.ShowDialog()
+        FormHelp.Dispose()
 
     End Sub
 

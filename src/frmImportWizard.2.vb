@@ -102,7 +102,7 @@ Partial Public Class frmImportWizard
     Private Sub btnRemoveTemplate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemoveTemplate.Click
 
         Try
-            If dgvTemplates.CurrentRow.Index > -1 Then
+            If dgvTemplates.CurrentRow IsNot Nothing AndAlso dgvTemplates.CurrentRow.Index > -1 Then
                 ' Cells(0) and Cells(1) go by data column order (GUID, then name), not by the
                 ' DisplayIndex set when the grid loads.
                 Dim RC As MsgBoxResult = MsgBox("Are you sure you want to Remove template '" & dgvTemplates.CurrentRow.Cells(1).Value.ToString & "'?", MsgBoxStyle.YesNoCancel, "Confirm Remove")
@@ -160,7 +160,7 @@ Partial Public Class frmImportWizard
                 frmEdit.ShowDialog()
 
             Catch ex As Exception
-                'Ignore error
+                MsgBox(ex.Message)
             Finally
 
                 'reload grid
@@ -240,9 +240,7 @@ Partial Public Class frmImportWizard
             SaveFileDialog1.FileName = "NewImport.csv"
         End If
 
-        SaveFileDialog1.ShowDialog()
-
-        If SaveFileDialog1.FileName.Length > 0 Then
+        If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
             tbOutputFileName.Text = SaveFileDialog1.FileName
         End If
 
@@ -269,9 +267,7 @@ Partial Public Class frmImportWizard
             OpenFileDialog1.Filter = "Input File (*.csv;*.txt;*.dat)|*.csv;*.txt;*.dat|All files (*.*)|*.*"
         End If
 
-        OpenFileDialog1.ShowDialog()
-
-        If OpenFileDialog1.FileName.Length > 0 Then
+        If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
             ' Keeps the trailing backslash, e.g. "C:\Data\herd.xls" gives "C:\Data\" here and
             ' "herd.xls" below.
             My.Settings.InitialDirectory = OpenFileDialog1.FileName.Substring(0, OpenFileDialog1.FileName.LastIndexOf("\") + 1)
@@ -363,17 +359,20 @@ Partial Public Class frmImportWizard
         ' Starts a new Excel instance through late binding, so Excel must be installed. Close and
         ' Quit below end that instance after the names are read.
         objExcel = CreateObject("Excel.Application")
-        objWB = objExcel.Workbooks.Open(PrmExcelPath)
+        Try
+            objWB = objExcel.Workbooks.Open(PrmExcelPath)
 
-        For Each objWS In objWB.Worksheets
-            ' Worksheet names cannot contain '*', so it cannot split a name. The trailing '*'
-            ' leaves an empty last element, e.g. "Sheet1*Sheet2*" gives {"Sheet1", "Sheet2", ""},
-            ' and callers must skip empty entries.
-            ReturnList = ReturnList & CType(objWS, Microsoft.Office.Interop.Excel.Worksheet).Name & "*"
-        Next
+            For Each objWS In objWB.Worksheets
+                ' Worksheet names cannot contain '*', so it cannot split a name. The trailing '*'
+                ' leaves an empty last element, e.g. "Sheet1*Sheet2*" gives {"Sheet1", "Sheet2",
+                ' ""}, and callers must skip empty entries.
+                ReturnList = ReturnList & CType(objWS, Microsoft.Office.Interop.Excel.Worksheet).Name & "*"
+            Next
 
-        objWB.Close(SaveChanges:=False)
-        objExcel.Quit()
+            objWB.Close(SaveChanges:=False)
+        Finally
+            objExcel.Quit()
+        End Try
 
         ' if casting to an object instead of NAR, you must set the
         ' cast object to nothing

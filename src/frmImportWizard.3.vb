@@ -26,10 +26,10 @@ Partial Public Class frmImportWizard
             ' Jet read mixed-type columns as text.
             provstring = "Extended Properties=""Excel 8.0;HDR=" & ImportHeaders & ";IMEX=1"""
             Dim datatab As DataTable
-            ' EndsWith is case-sensitive, so only a lower-case ".xlsx" goes to the ACE provider.
-            ' Everything else is opened with Jet.
-            If myPath.EndsWith(".xlsx") Then
-                provstring = "Extended Properties=""Excel 12.0;HDR=" & ImportHeaders & ";IMEX=2"""
+            ' An ".xlsx" file, in any case, goes to the ACE provider. Everything else is opened
+            ' with Jet.
+            If myPath.EndsWith(".xlsx", StringComparison.OrdinalIgnoreCase) Then
+                provstring = "Extended Properties=""Excel 12.0;HDR=" & ImportHeaders & ";IMEX=1"""
                 con = New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source='" & myPath & " '; " & provstring)
             Else
                 con = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; Data Source='" & myPath & " '; " & provstring)
@@ -57,6 +57,8 @@ Partial Public Class frmImportWizard
                 Next
                 datatab.Rows.Add(columns)
             Next
+            ' The text copy is kept as dt, which added date and code columns extend.
+            dt = datatab
             dgvSampleFile.DataSource = datatab
 
             For Each col As DataGridViewColumn In dgvSampleFile.Columns
@@ -98,91 +100,92 @@ Partial Public Class frmImportWizard
             dt.Columns.Clear()
 
             CSVHeader = ""
-            Dim fileReader As System.IO.StreamReader = My.Computer.FileSystem.OpenTextFileReader(strFileName)
+            Using fileReader As System.IO.StreamReader = My.Computer.FileSystem.OpenTextFileReader(strFileName)
 
-            ' Handle The Header
-            CSVHeader = fileReader.ReadLine
-
-            i = 0
-            Try
-                ' Each skipped line overwrites CSVHeader. The column count is therefore taken from
-                ' the first line after the skipped ones: with AdditionalSpaces = 2 it comes from
-                ' the third line.
-                If AdditionalSpaces > 0 Then
-                    For IncrementCounter As Integer = 1 To AdditionalSpaces Step 1
-                        CSVHeader = fileReader.ReadLine
-                    Next
-                End If
-            Catch ex As Exception
-
-            End Try
-
-            count = 0
-            array = CSVHeader.Split(delimiter)
-            count = (array.Length) - 1
-            ReDim strArray(count)
-            For LoadCounter = 0 To count Step 1
-                ' Columns are named Col0, Col1, and so on. The grid headers below become "Col 0",
-                ' "Col 1", and that prefix is what the show-unused and save logic test for.
-                dt.Columns.Add("Col" + LoadCounter.ToString)
-                strArray(LoadCounter) = " "
-            Next
-
-            ' See if the colnames checkbox is ticked, if so skip the first line
-            If colnames Then
-                Dim strHeaders() As String
-                strHeaders = CSVHeader.Split(delimiter)
+                ' Handle The Header
                 CSVHeader = fileReader.ReadLine
-            End If
 
-            ' A file with no lines leaves CSVHeader as Nothing and the loop is skipped.
-            MoreLines = CSVHeader Is Nothing
-            Do Until MoreLines
-
+                i = 0
                 Try
-                    array = CSVHeader.Split(delimiter) 'Split the current line into its fields using the delimiter
-
-                    If qualifier.Length > 0 Then
-                        For CounterRowFields = 0 To count Step 1
-                            If CounterRowFields < array.Length Then
-                                ' Every occurrence of the qualifier is removed anywhere in the
-                                ' field, and this happens after splitting. A delimiter inside a
-                                ' qualified field has already split it.
-                                array(CounterRowFields) = array(CounterRowFields).Replace(qualifier, "")
-                            End If
+                    ' Each skipped line overwrites CSVHeader. The column count is therefore taken from
+                    ' the first line after the skipped ones: with AdditionalSpaces = 2 it comes from
+                    ' the third line.
+                    If AdditionalSpaces > 0 Then
+                        For IncrementCounter As Integer = 1 To AdditionalSpaces Step 1
+                            CSVHeader = fileReader.ReadLine
                         Next
-                    End If
-
-                    ' A row is added as-is only when it has exactly as many fields as the column
-                    ' line. Both shorter and longer rows go through the else branch. With 4
-                    ' columns, a 2-field row gets two "" values appended and a 6-field row loses
-                    ' its last two fields.
-                    If array.Length = count + 1 Then 'If the count matches then Insert the array 
-                        dt.Rows.Add(array)
-
-                    Else 'If they don't match then Parse Each Delimited Item and check the total number of columns and add an empty item to the array for any missing columns. 
-                        Dim values(count) As Object
-                        For ColumnVals As Integer = 0 To count Step 1
-                            If ColumnVals < array.Length Then
-                                values(ColumnVals) = array(ColumnVals)
-                            Else
-                                values(ColumnVals) = ""
-                            End If
-                        Next
-                        dt.Rows.Add(values) ' Insert the updated array now that it matches the header. 
-                    End If
-                    ' EndOfStream is checked after the current row is added, so the last line of
-                    ' the file is still imported.
-                    If fileReader.EndOfStream = False Then
-                        CSVHeader = fileReader.ReadLine
-                    Else
-                        MoreLines = True
                     End If
                 Catch ex As Exception
-                End Try
-            Loop
 
-            fileReader.Dispose()
+                End Try
+
+                count = 0
+                ' An empty file, or one no longer than the lines skipped, gives one empty column.
+                array = SplitFields(If(CSVHeader, ""), delimiter, qualifier)
+                count = (array.Length) - 1
+                ReDim strArray(count)
+                For LoadCounter = 0 To count Step 1
+                    ' Columns are named Col0, Col1, and so on. The grid headers below become "Col 0",
+                    ' "Col 1", and that prefix is what the show-unused and save logic test for.
+                    dt.Columns.Add("Col" + LoadCounter.ToString)
+                    strArray(LoadCounter) = " "
+                Next
+
+                ' See if the colnames checkbox is ticked, if so skip the first line
+                If colnames Then
+                    Dim strHeaders() As String
+                    strHeaders = SplitFields(If(CSVHeader, ""), delimiter, qualifier)
+                    CSVHeader = fileReader.ReadLine
+                End If
+
+                ' A file with no lines leaves CSVHeader as Nothing and the loop is skipped.
+                MoreLines = CSVHeader Is Nothing
+                Do Until MoreLines
+
+                    Try
+                        array = SplitFields(CSVHeader, delimiter, qualifier) 'Split the current line into its fields using the delimiter
+
+                        If qualifier.Length > 0 Then
+                            For CounterRowFields = 0 To count Step 1
+                                If CounterRowFields < array.Length Then
+                                    ' Every occurrence of the qualifier is removed anywhere in the
+                                    ' field, and this happens after splitting. A delimiter inside a
+                                    ' qualified field stays in it.
+                                    array(CounterRowFields) = array(CounterRowFields).Replace(qualifier, "")
+                                End If
+                            Next
+                        End If
+
+                        ' A row is added as-is only when it has exactly as many fields as the column
+                        ' line. Both shorter and longer rows go through the else branch. With 4
+                        ' columns, a 2-field row gets two "" values appended and a 6-field row loses
+                        ' its last two fields.
+                        If array.Length = count + 1 Then 'If the count matches then Insert the array 
+                            dt.Rows.Add(array)
+
+                        Else 'If they don't match then Parse Each Delimited Item and check the total number of columns and add an empty item to the array for any missing columns. 
+                            Dim values(count) As Object
+                            For ColumnVals As Integer = 0 To count Step 1
+                                If ColumnVals < array.Length Then
+                                    values(ColumnVals) = array(ColumnVals)
+                                Else
+                                    values(ColumnVals) = ""
+                                End If
+                            Next
+                            dt.Rows.Add(values) ' Insert the updated array now that it matches the header. 
+                        End If
+                        ' EndOfStream is checked after the current row is added, so the last line of
+                        ' the file is still imported.
+                        If fileReader.EndOfStream = False Then
+                            CSVHeader = fileReader.ReadLine
+                        Else
+                            MoreLines = True
+                        End If
+                    Catch ex As Exception
+                    End Try
+                Loop
+
+            End Using
 
             dgvSampleFile.DataSource = dt
             For Each col As DataGridViewColumn In dgvSampleFile.Columns
@@ -227,7 +230,7 @@ Partial Public Class frmImportWizard
                             ' counted as failures instead of stopping the loop.
                             If Row.Cells(EIDCol).Value.ToString.Trim.Substring(3, 1) <> " " Then
                                 Dim tmpString As String = Row.Cells(EIDCol).Value.ToString.Trim.Substring(0, 3) + " "
-                                tmpString += Row.Cells(EIDCol).Value.ToString.Trim.Substring(3, Row.Cells(EIDCol).Value.ToString.Length - 3)
+                                tmpString += Row.Cells(EIDCol).Value.ToString.Trim.Substring(3, Row.Cells(EIDCol).Value.ToString.Trim.Length - 3)
                                 Row.Cells(EIDCol).Value = tmpString
                             End If
                         End If

@@ -327,6 +327,7 @@ Partial Public Class frmImportWizard
             ' ShowDialog blocks until the validation form closes, so ValResult is read only after
             ' the user has dealt with the warnings.
             f2.ShowDialog()
+            f2.Dispose()
             result = ValResult
         End If
 

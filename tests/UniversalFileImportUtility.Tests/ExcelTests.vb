@@ -37,6 +37,21 @@ Public Class ExcelTests
     End Sub
 
     <Fact>
+    Public Sub AColumnAddedToASheetsPreviewKeepsTheMappedHeaders()
+        Dim wizard As frmImportWizard = WizardTests.Preview(Fixture("herd.xls"), WizardTests.WeighingColumns, clTemplateDetails.FileFormat.Excel, "Weights")
+        Answer(Function(f) TypeOf f Is frmAddDate,
+               Sub(f)
+                   CType(Part(f, "cbDateCol"), ComboBox).SelectedItem = "Date of Note"
+                   Run(f, "btnOK_Click", f, EventArgs.Empty)
+               End Sub)
+        Run(wizard, "btnAddDate_Click", wizard, EventArgs.Empty)
+
+        Dim grid As DataGridView = Part(wizard, "dgvSampleFile")
+        Assert.Equal({"Animal Tag", "Elect ID (EID)", "Weight", "Weigh Date", "Obs Code", "Date of Note"}, grid.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.HeaderText))
+        wizard.Close()
+    End Sub
+
+    <Fact>
     Public Sub ASheetThatIsNotInTheWorkbookGetsTheCallersMessage()
         Dim said As Func(Of String) = CloseMessageBox()
         Dim wizard As frmImportWizard = WizardTests.Preview(Fixture("herd.xls"), WizardTests.WeighingColumns, clTemplateDetails.FileFormat.Excel)

@@ -135,6 +135,59 @@ Public Class WizardTests
         wizard.Close()
     End Sub
     <Fact>
+    Public Sub AnEmptyFilePreviewsWithoutAnError()
+        Dim wizard As frmImportWizard = Nothing
+        Assert.Null(MessageDuring(Sub() wizard = Preview(Csv(""), WeighingColumns)))
+        Assert.Equal(2, Tab(wizard))
+        Assert.Equal(0, CType(Part(wizard, "dgvSampleFile"), DataGridView).Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+        wizard.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AQualifiedFieldKeepsTheDelimiterItHolds()
+        Dim wizard As frmImportWizard = Preview(Csv("Tag,Weight,Comment" & vbLf & "A101,350,""Lame, treated""" & vbLf),
+                                                {New clColumnMapping(0, "Animal Tag"), New clColumnMapping(1, "Weight")})
+        Dim grid As DataGridView = Part(wizard, "dgvSampleFile")
+        Assert.Equal({"A101", "350", "Lame, treated"}, grid.Rows(0).Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value))
+        wizard.Close()
+    End Sub
+
+    <Fact>
+    Public Sub CancelledFileDialogsKeepTheChosenFiles()
+        Dim wizard As frmImportWizard = Preview(Csv(Weighings), WeighingColumns)
+        Dim input As String = Part(wizard, "tbInputFileName").Text
+        Part(wizard, "tbOutputFileName").Text = "C:\Imports\import.dat"
+        Settings("InitialDirectory") = AppDir
+        Settings("LastFileName") = "herd.csv"
+        For Each chooser As String In {"btnSelectOutputFile_Click", "btnSelectImportFile_Click"}
+            Answer(Function(f) f.GetType().Name = "DialogForm", Sub(f) f.Close())
+            Run(wizard, chooser, wizard, EventArgs.Empty)
+        Next
+
+        Assert.Equal("C:\Imports\import.dat", Part(wizard, "tbOutputFileName").Text)
+        Assert.Equal(input, Part(wizard, "tbInputFileName").Text)
+        Assert.Equal(AppDir, Settings("InitialDirectory"))
+        wizard.Close()
+    End Sub
+
+    <Fact>
+    Public Sub RemoveWithNoTemplateListedDoesNothing()
+        ClearStore()
+        SharedValue("OutputFileName") = ""
+        ' With no templates the wizard asks for one at once; the user cancels that.
+        Answer(Function(f) TypeOf f Is frmAddNew,
+               Sub(f)
+                   ClickOnMessageBox("Yes")
+                   f.Close()
+               End Sub)
+        Dim wizard As New frmImportWizard
+        wizard.Show()
+        Run(wizard, "btnRemoveTemplate_Click", wizard, EventArgs.Empty)
+        Assert.Equal(0, CType(Part(wizard, "dgvTemplates"), DataGridView).Rows.Count)
+        wizard.Close()
+    End Sub
+
+    <Fact>
     Public Sub StartedByHerdMasterTheFilesAreFilledInAndTheLastButtonImports()
         Dim wizard As frmImportWizard = Preview(Csv(Weighings), WeighingColumns)
         wizard.Close()
