@@ -9,7 +9,7 @@ Partial Class frmEditTemplate
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmEditTemplate))
         Me.GroupBox1 = New System.Windows.Forms.GroupBox
-        Me.tbSheetName = New System.Windows.Forms.ComboBox
+        Me.cbSheetName = New System.Windows.Forms.ComboBox
         Me.lblSheetName = New System.Windows.Forms.Label
         Me.Label5 = New System.Windows.Forms.Label
         Me.tbLinesToSkip = New System.Windows.Forms.TextBox
@@ -262,7 +262,7 @@ Partial Class frmEditTemplate
         '
         'GroupBox1
         '
-        Me.GroupBox1.Controls.Add(Me.tbSheetName)
+        Me.GroupBox1.Controls.Add(Me.cbSheetName)
         Me.GroupBox1.Controls.Add(Me.lblSheetName)
         Me.GroupBox1.Controls.Add(Me.Label5)
         Me.GroupBox1.Controls.Add(Me.tbLinesToSkip)
@@ -282,13 +282,13 @@ Partial Class frmEditTemplate
         Me.GroupBox1.TabStop = False
         Me.GroupBox1.Text = "File Format Info"
         '
-        'tbSheetName
+        'cbSheetName
         '
-        Me.tbSheetName.FormattingEnabled = True
-        Me.tbSheetName.Location = New System.Drawing.Point(81, 53)
-        Me.tbSheetName.Name = "tbSheetName"
-        Me.tbSheetName.Size = New System.Drawing.Size(155, 21)
-        Me.tbSheetName.TabIndex = 14
+        Me.cbSheetName.FormattingEnabled = True
+        Me.cbSheetName.Location = New System.Drawing.Point(81, 53)
+        Me.cbSheetName.Name = "cbSheetName"
+        Me.cbSheetName.Size = New System.Drawing.Size(155, 21)
+        Me.cbSheetName.TabIndex = 14
         '
         'lblSheetName
         '

@@ -119,9 +119,9 @@ Partial Public Class frmEditTemplate
                     ' A blank sheet name shows Sheet1, the default name of the first worksheet in
                     ' a new Excel workbook.
                     If asi.SheetName.Length > 0 Then
-                        tbSheetName.Text = asi.SheetName
+                        cbSheetName.Text = asi.SheetName
                     Else
-                        tbSheetName.Text = "Sheet1"
+                        cbSheetName.Text = "Sheet1"
                     End If
 
                     'Load the column mappings

@@ -58,7 +58,7 @@ Partial Public Class frmEditTemplate
             TemplateDet.TextQualifier = tbTextQualifier.Text
             TemplateDet.SkipFirstRow = cbColNames.Checked
             TemplateDet.AddSpaceToEIDs = cb_AddSpaces.Checked
-            TemplateDet.SheetName = tbSheetName.Text
+            TemplateDet.SheetName = cbSheetName.Text
             ' A blank or non-numeric skip count is saved as 0.
             Try
                 TemplateDet.SkipAdditionalRows = CInt(tbLinesToSkip.Text)
@@ -127,7 +127,7 @@ Partial Public Class frmEditTemplate
             Dim da As System.Data.OleDb.OleDbDataAdapter
             ' OLE DB addresses a worksheet as [Name$]. Any "]" is removed so the name cannot close
             ' the bracket early.
-            da = New System.Data.OleDb.OleDbDataAdapter("select * from [" & tbSheetName.Text.Replace("]", "") & "$]", xlCnt)
+            da = New System.Data.OleDb.OleDbDataAdapter("select * from [" & cbSheetName.Text.Replace("]", "") & "$]", xlCnt)
             Dim ds As New DataSet
             da.Fill(ds)
 
@@ -198,7 +198,7 @@ Partial Public Class frmEditTemplate
             ' This match uses the provider's exact message text. Any other wording falls through
             ' to the generic error message.
             If ex.Message.Contains("is not a valid name.  Make sure that it does not include invalid characters or punctuation and that it is not too long.") Then
-                MsgBox("The Sheet Name specified could not be found in the selected file, verify there is a '" & tbSheetName.Text & "' sheet in your excel file and try again")
+                MsgBox("The Sheet Name specified could not be found in the selected file, verify there is a '" & cbSheetName.Text & "' sheet in your excel file and try again")
             Else
                 MsgBox("Errors occured while loading selected file: " & ex.Message)
             End If
@@ -533,15 +533,15 @@ Partial Public Class frmEditTemplate
 
     Private Sub LoadExcelSheetNames()
         Try
-            tbSheetName.Items.Clear()
+            cbSheetName.Items.Clear()
             For Each sheetName As String In GetSheetNames(tbSampleFileName.Text)
                 If sheetName.Length > 0 Then
-                    tbSheetName.Items.Add(sheetName)
+                    cbSheetName.Items.Add(sheetName)
                 End If
             Next
             ' If the workbook gave no names, this throws and the error is swallowed, leaving the
             ' list empty.
-            tbSheetName.SelectedIndex = 0
+            cbSheetName.SelectedIndex = 0
         Catch ex As Exception
         End Try
     End Sub
@@ -606,10 +606,10 @@ Partial Public Class frmEditTemplate
                 Me.tbRowDelimiter.Enabled = True
                 Me.tbLinesToSkip.Enabled = True
                 Me.lblSheetName.Visible = False
-                Me.tbSheetName.Visible = False
+                Me.cbSheetName.Visible = False
             Else
                 Me.lblSheetName.Visible = True
-                Me.tbSheetName.Visible = True
+                Me.cbSheetName.Visible = True
                 Me.tbTextQualifier.Enabled = False
                 Me.tbRowDelimiter.Enabled = False
                 Me.tbLinesToSkip.Enabled = False

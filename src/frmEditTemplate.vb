@@ -73,12 +73,7 @@ Partial Public Class frmEditTemplate
     Friend WithEvents GroupCode3ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents GroupCode4ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MobToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    ''' <summary>
-    ''' tbSheetName is declared as a ComboBox despite its prefix. It therefore has Items,
-    ''' SelectedIndex and SelectedItem as well as Text, and a typed-in name and a picked name can
-    ''' both reach Text.
-    ''' </summary>
-    Friend WithEvents tbSheetName As System.Windows.Forms.ComboBox
+    Friend WithEvents cbSheetName As System.Windows.Forms.ComboBox
     Friend WithEvents ByIVFToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ImplantDateToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents AddressLine1ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

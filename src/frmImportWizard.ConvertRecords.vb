@@ -540,7 +540,7 @@ Partial Public Class frmImportWizard
     End Function
 
     Private Function ConvertAnimalNotes() As String
-        Return ConvertRecords("Animal Notes", IdentifierFilter("[Animal Note] <> '' and [Date of Note] <> ''"), Function(r) populateAnimalNotesClass(New clImportAnimalDairy, r).ReturnSBImportLine)
+        Return ConvertRecords("Animal Notes", IdentifierFilter("[Animal Note] <> '' and [Date of Note] <> ''"), Function(r) populateAnimalNotesClass(New clImportAnimalDiary, r).ReturnSBImportLine)
     End Function
 
     Private Function ConvertAnimalSales() As String

@@ -28,7 +28,7 @@ Partial Class frmImportWizard
         Me.btnSelectOutputFile = New System.Windows.Forms.Button
         Me.tbOutputFileName = New System.Windows.Forms.TextBox
         Me.GroupBox1 = New System.Windows.Forms.GroupBox
-        Me.tbSheetName = New System.Windows.Forms.ComboBox
+        Me.cbSheetName = New System.Windows.Forms.ComboBox
         Me.lblSheetName = New System.Windows.Forms.Label
         Me.btnSelectImportFile = New System.Windows.Forms.Button
         Me.tbInputFileName = New System.Windows.Forms.TextBox
@@ -501,7 +501,7 @@ Partial Class frmImportWizard
         '
         'GroupBox1
         '
-        Me.GroupBox1.Controls.Add(Me.tbSheetName)
+        Me.GroupBox1.Controls.Add(Me.cbSheetName)
         Me.GroupBox1.Controls.Add(Me.lblSheetName)
         Me.GroupBox1.Controls.Add(Me.btnSelectImportFile)
         Me.GroupBox1.Controls.Add(Me.tbInputFileName)
@@ -512,13 +512,13 @@ Partial Class frmImportWizard
         Me.GroupBox1.TabStop = False
         Me.GroupBox1.Text = "Import File (File to be imported)"
         '
-        'tbSheetName
+        'cbSheetName
         '
-        Me.tbSheetName.FormattingEnabled = True
-        Me.tbSheetName.Location = New System.Drawing.Point(7, 69)
-        Me.tbSheetName.Name = "tbSheetName"
-        Me.tbSheetName.Size = New System.Drawing.Size(183, 21)
-        Me.tbSheetName.TabIndex = 16
+        Me.cbSheetName.FormattingEnabled = True
+        Me.cbSheetName.Location = New System.Drawing.Point(7, 69)
+        Me.cbSheetName.Name = "cbSheetName"
+        Me.cbSheetName.Size = New System.Drawing.Size(183, 21)
+        Me.cbSheetName.TabIndex = 16
         '
         'lblSheetName
         '

@@ -114,7 +114,7 @@ Partial Public Class frmImportWizard
     ''' Animal notes are matched by tag and EID. "Date of Note" is also the date header for contact
     ''' notes, so one column name serves both.
     ''' </summary>
-    Private Function populateAnimalNotesClass(ByRef c As clImportAnimalDairy, ByRef DR As DataRowView) As clImportAnimalDairy
+    Private Function populateAnimalNotesClass(ByRef c As clImportAnimalDiary, ByRef DR As DataRowView) As clImportAnimalDiary
         On Error Resume Next
         c.AnimalTag = CStr(DR("Animal Tag"))
         c.EID = CStr(DR("Elect ID (EID)"))

@@ -300,7 +300,7 @@ Partial Public Class frmImportWizard
 
         ' Validation runs before the save prompt, so an invalid mapping is never offered for
         ' saving.
-        If Not Valimadated() Then Exit Sub
+        If Not MappingValidated() Then Exit Sub
 
         If SaveRequired Then
             Dim result As MsgBoxResult = MsgBox("Save changes to mapped columns?", MsgBoxStyle.YesNoCancel, "Save Column Mapping Changes?")

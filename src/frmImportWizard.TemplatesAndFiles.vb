@@ -172,7 +172,7 @@ Partial Public Class frmImportWizard
 
     End Sub
 
-    Private Sub dgvTemplates_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvTemplates.CellDoubleClick
+    Private Sub dgvTemplates_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvTemplates.CellDoubleClick
 
         Try
 
@@ -283,8 +283,8 @@ Partial Public Class frmImportWizard
                 If Not IsNothing(objTemplate.SheetName) Then
                     If objTemplate.SheetName.Length > 0 Then
                         'Remember the sheet name selected last time for this template
-                        If tbSheetName.Items.Contains(objTemplate.SheetName) = True Then
-                            tbSheetName.Text = objTemplate.SheetName
+                        If cbSheetName.Items.Contains(objTemplate.SheetName) = True Then
+                            cbSheetName.Text = objTemplate.SheetName
                         End If
                     End If
                 End If
@@ -311,13 +311,13 @@ Partial Public Class frmImportWizard
 
                     'Is Excel file and has Sheet name?
                     If objTemplate.Format = clTemplateDetails.FileFormat.Excel Then
-                        If tbSheetName.Text.Length > 0 Then
+                        If cbSheetName.Text.Length > 0 Then
                             ' Saves only when the sheet differs from the stored one. A failed save
                             ' exits so the wizard stays on this tab.
-                            If tbSheetName.Text <> objTemplate.SheetName Then
+                            If cbSheetName.Text <> objTemplate.SheetName Then
                                 'update template
                                 Try
-                                    objTemplate.SheetName = tbSheetName.Text
+                                    objTemplate.SheetName = cbSheetName.Text
                                     objTemplate.SaveChanges(SelectedTemplate)
                                 Catch ex As Exception
                                     MsgBox("Unable to update Sheetname: " & ex.Message)
@@ -388,17 +388,17 @@ Partial Public Class frmImportWizard
 
         Try
             ' Cleared first so sheets from a previously chosen workbook do not remain.
-            tbSheetName.Items.Clear()
+            cbSheetName.Items.Clear()
 
             Dim i As Integer
             Dim ReturnList() As String = GetSheetNames(tbInputFileName.Text)
             For i = 0 To ReturnList.Length - 1
                 Dim s As String = ReturnList(i)
                 ' Skips the empty element left by the trailing separator.
-                If s.Length > 0 Then tbSheetName.Items.Add(s)
+                If s.Length > 0 Then cbSheetName.Items.Add(s)
             Next
             ' Throws when the workbook gave no names; the catch leaves the combo empty.
-            tbSheetName.SelectedIndex = 0   'Select first one
+            cbSheetName.SelectedIndex = 0   'Select first one
         Catch ex As Exception
             'Ignore Error
         End Try

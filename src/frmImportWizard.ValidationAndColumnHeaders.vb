@@ -17,7 +17,7 @@ Partial Public Class frmImportWizard
     ''' Otherwise the warnings appear in a modal frmValidation, and the return value is taken from
     ''' ValResult once that dialog closes. No single check blocks the import on its own.
     ''' </summary>
-    Private Function Valimadated() As Boolean
+    Private Function MappingValidated() As Boolean
         ' The result starts as True, so a mapping with no warnings passes without asking the user.
         Dim result As Boolean = True : Dim strResponse As String = ""
         Dim arrColumnNames As New ArrayList
@@ -352,8 +352,8 @@ Partial Public Class frmImportWizard
             ' it back on the next line.
             If column.HeaderText = MI.Text Then column.HeaderText = "Col" & column.Index.ToString
         Next
-        ' The menu item text becomes the field type, so it must match the names Valimadated looks
-        ' for exactly.
+        ' The menu item text becomes the field type, so it must match the names MappingValidated
+        ' looks for exactly.
         dgvSampleFile.Columns(CurrentSelColumn).HeaderText = MI.Text
     End Sub
 

@@ -18,11 +18,7 @@ Partial Public Class frmImportWizard
     Friend WithEvents WhoTestedToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents WeeksPregnentToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ActiveToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    ''' <summary>
-    ''' This field is a ComboBox despite the tb prefix, so code reaches it through ComboBox members
-    ''' such as Text, Items and SelectedIndex.
-    ''' </summary>
-    Friend WithEvents tbSheetName As System.Windows.Forms.ComboBox
+    Friend WithEvents cbSheetName As System.Windows.Forms.ComboBox
     Friend WithEvents lblSheetName As System.Windows.Forms.Label
     Friend WithEvents ByIVFToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ImplantDateToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

@@ -59,9 +59,9 @@ Public Class frmTemplateMaintenance
     End Sub
 
     ''' <summary>
-    ''' Handles double-click. A header row gives RowIndex -1 and is ignored.
+    ''' A header row gives RowIndex -1 and is ignored.
     ''' </summary>
-    Private Sub dgvTemplates_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvTemplates.CellDoubleClick
+    Private Sub dgvTemplates_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvTemplates.CellDoubleClick
 
         'shouldn't throw this exception on the cellclick event, but it does so I better catch it
         Try

@@ -10,7 +10,7 @@ Public Class ExcelTests
         edit.Show()
         Part(edit, "tbSampleFileName").Text = Fixture("herd.xlsx")
         Run(edit, "LoadExcelSheetNames")
-        Dim sheets As ComboBox = Part(edit, "tbSheetName")
+        Dim sheets As ComboBox = Part(edit, "cbSheetName")
         Assert.Equal({"Weights", "Animals"}, sheets.Items.Cast(Of String))
 
         sheets.SelectedItem = "Weights"

@@ -31,7 +31,7 @@ Public Class WizardTests
         Part(wizard, "tbOutputFileName").Text = OutputFile
         If sheet.Length > 0 Then
             Run(wizard, "LoadExcelSheetNames")
-            CType(Part(wizard, "tbSheetName"), ComboBox).SelectedItem = sheet
+            CType(Part(wizard, "cbSheetName"), ComboBox).SelectedItem = sheet
         End If
         Run(wizard, "btn2Next_Click", wizard, EventArgs.Empty)
         Return wizard

@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Holds one dated note for an animal and writes it as an "AnimalNote" line.
 ''' </summary>
-Public Class clImportAnimalDairy
+Public Class clImportAnimalDiary
     Private _AnimalTag As String
     Private _EID As String
     Private _DateofNote As String
