@@ -152,7 +152,6 @@ Public Class clTemplateDetails
         Dim TT_DS As New DataSet
         With TT_DS
             Dim dr As DataRow
-            Dim e As Exception
 
             .Tables.Clear()
             Try
@@ -162,7 +161,6 @@ Public Class clTemplateDetails
                     ' schema but hold no rows, so Find returns Nothing.
                     .ReadXml(My.Application.Info.DirectoryPath & "\Data\Templates.xml")
                 Catch ex As Exception
-                    e = ex
                 End Try
 
                 ' Find needs the schema to give Tables(0) a primary key, which is the template
@@ -218,8 +216,7 @@ Public Class clTemplateDetails
 
                 .Dispose()
             Catch ex As Exception
-                e = ex
-                MsgBox(e.Message)
+                MsgBox(ex.Message)
             End Try
         End With
     End Sub
@@ -228,14 +225,11 @@ Public Class clTemplateDetails
         Dim TT_DS As New DataSet
         Try
             With TT_DS
-                Dim e As Exception
-
                 .Tables.Clear()
                 .ReadXmlSchema(My.Application.Info.DirectoryPath & "\Data\TTH_XML.xsd")
                 Try
                     .ReadXml(My.Application.Info.DirectoryPath & "\Data\Templates.xml")
                 Catch ex As Exception
-                    e = ex
                     If StoreHoldsData() Then Throw
                 End Try
                 Dim dr As DataRow = .Tables(0).Rows.Find(currentGUID)
@@ -307,14 +301,11 @@ Public Class clTemplateDetails
         Dim TT_DS As New DataSet
         Try
             With TT_DS
-                Dim e As Exception
-
                 .Tables.Clear()
                 .ReadXmlSchema(My.Application.Info.DirectoryPath & "\Data\TTH_XML.xsd")
                 Try
                     .ReadXml(My.Application.Info.DirectoryPath & "\Data\Templates.xml")
                 Catch ex As Exception
-                    e = ex
                     If StoreHoldsData() Then Throw
                 End Try
 
@@ -357,14 +348,11 @@ Public Class clTemplateDetails
         Dim TT_DS As New DataSet
         Try
             With TT_DS
-                Dim e As Exception
-
                 .Tables.Clear()
                 .ReadXmlSchema(My.Application.Info.DirectoryPath & "\Data\TTH_XML.xsd")
                 Try
                     .ReadXml(My.Application.Info.DirectoryPath & "\Data\Templates.xml")
                 Catch ex As Exception
-                    e = ex
                     If StoreHoldsData() Then Throw
                 End Try
                 ' Row values follow the same column positions as in LoadDetails.
@@ -419,14 +407,11 @@ Public Class clTemplateDetails
         Dim ds As New DataSet
         Try
             With ds
-                Dim e As Exception
-
                 .Tables.Clear()
                 .ReadXmlSchema(My.Application.Info.DirectoryPath & "\Data\TTH_XML.xsd")
                 Try
                     .ReadXml(My.Application.Info.DirectoryPath & "\Data\Templates.xml")
                 Catch ex As Exception
-                    e = ex
                 End Try
                 ' Reusing one array is fine, since Rows.Add copies the values into a new row.
                 Dim a(2) As Object
@@ -449,14 +434,11 @@ Public Class clTemplateDetails
         Dim TT_DS As New DataSet
         Try
             With TT_DS
-                Dim e As Exception
-
                 .Tables.Clear()
                 .ReadXmlSchema(My.Application.Info.DirectoryPath & "\Data\TTH_XML.xsd")
                 Try
                     .ReadXml(My.Application.Info.DirectoryPath & "\Data\Templates.xml")
                 Catch ex As Exception
-                    e = ex
                     If StoreHoldsData() Then Throw
                 End Try
                 Dim dr As DataRow = .Tables(0).Rows.Find(nGID)

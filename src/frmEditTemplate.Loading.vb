@@ -1,6 +1,5 @@
 Imports System.Data.OleDb
 Imports System.IO
-Imports UniversalFileImportUtility.Utils
 Imports Microsoft.Office.Interop
 Partial Public Class frmEditTemplate
     Inherits System.Windows.Forms.Form

@@ -3,7 +3,6 @@ Imports System.Data.OleDb
 Imports SB_Crypt
 Imports System.Data.SqlClient
 Imports Microsoft.Office.Interop.Excel
-Imports Scripting
 Partial Public Class frmImportWizard
     Inherits System.Windows.Forms.Form
 

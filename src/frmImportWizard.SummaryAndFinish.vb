@@ -7,7 +7,6 @@ Imports Microsoft.VisualBasic
 Imports System.Data.OleDb
 Imports Microsoft.Office.Interop
 Imports System.Runtime.InteropServices
-Imports WizardArrows.ArrowDirection
 Imports SB_Crypt
 
 #End Region

@@ -366,7 +366,7 @@ Partial Public Class frmImportWizard
                 ' Worksheet names cannot contain '*', so it cannot split a name. The trailing '*'
                 ' leaves an empty last element, e.g. "Sheet1*Sheet2*" gives {"Sheet1", "Sheet2",
                 ' ""}, and callers must skip empty entries.
-                ReturnList = ReturnList & CType(objWS, Microsoft.Office.Interop.Excel.Worksheet).Name & "*"
+                ReturnList = ReturnList & objWS.Name & "*"
             Next
 
             objWB.Close(SaveChanges:=False)

@@ -29,7 +29,7 @@ Public Class frmLicence
 
         Dim sPath As String = "iexplore.exe"
         Dim sURL As String = "http://brightgum.example/contactus"
-        Dim prc As Process = Process.Start(sPath, sURL)
+        Process.Start(sPath, sURL)
 
 
     End Sub
