@@ -189,7 +189,7 @@ Partial Public Class frmEditTemplate
     ''' A different sheet means different sample rows, so the sample is reloaded at once, the same
     ''' way as for a new skip count.
     ''' </summary>
-    Private Sub tbSheetName_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbSheetName.SelectedIndexChanged
+    Private Sub cbSheetName_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbSheetName.SelectedIndexChanged
         ' Same guard as the skip count: a sheet chosen while the form is loading is not a user
         ' edit.
         If FormLoading = False Then
